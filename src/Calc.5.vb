@@ -469,6 +469,7 @@ Partial Module Calc
 
 
         swr = New StreamWriter(strSourceFile, True, System.Text.Encoding.Default)
+        swr.NewLine = vbCrLf
         Try
             ' intRow is zero-based. A row past the end leaves the content unchanged apart from
             ' that trailing piece.
@@ -514,6 +515,7 @@ Partial Module Calc
                 fsw.Close()
 
                 swr = New StreamWriter(strSourceFile, True)
+                swr.NewLine = vbCrLf
 
 
                 For M = 0 To UBound(data) - 1
@@ -594,6 +596,7 @@ Partial Module Calc
 
 
         swr = New StreamWriter(strSourceFile, True, System.Text.Encoding.Default)
+        swr.NewLine = vbCrLf
 
 
         Try

@@ -41,9 +41,9 @@ Partial Module Calc
     ''' </summary>
     Public Function GetCurrentDirectory() As String
         Dim tempPathName As String
-        ' CodeBase names the running assembly file itself, so GetDirectoryName strips the file
+        ' Location names the running assembly file itself, so GetDirectoryName strips the file
         ' name and leaves only its folder.
-        tempPathName = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase)
+        tempPathName = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
         ' Callers can append a file name directly. A root folder already ending in the separator
         ' is left as is, so it is never doubled.
         If Microsoft.VisualBasic.Right(tempPathName, 1) <> System.IO.Path.DirectorySeparatorChar Then tempPathName = tempPathName + System.IO.Path.DirectorySeparatorChar

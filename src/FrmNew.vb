@@ -30,6 +30,7 @@ Public Class frmNew
             ' Encoding.Default is the device code page, so code that reads these files must use
             ' the same encoding to get the Chinese names back.
             Dim PROJECTPARAMETER As New StreamWriter(Calc.AppPath & "参数文件\项目名称.txt", True, Encoding.Default)
+            PROJECTPARAMETER.NewLine = vbCrLf
             Try
                 '保存在文本中
                 PROJECTPARAMETER.WriteLine(PROJECT)
@@ -63,6 +64,7 @@ Public Class frmNew
             其他参数文件.Close()
             ' 其他参数.txt gets four 未设置 lines as placeholders; every other project file stays empty.
             Dim PARAMETER As New StreamWriter(Calc.AppPath & "参数文件\" & PROJECT & "\" & "其他参数.txt", True, Encoding.Default)
+            PARAMETER.NewLine = vbCrLf
             Try
                 '保存在文本中
                 PARAMETER.WriteLine("未设置")
@@ -83,6 +85,7 @@ Public Class frmNew
             ' listed name whose folder is gone is listed again.
             If Not System.IO.Directory.Exists(Calc.AppPath & "参数文件\" & PROJECT) Then
                 Dim PROJECTPARAMETER As New StreamWriter(Calc.AppPath & "参数文件\项目名称.txt", True, Encoding.Default)
+                PROJECTPARAMETER.NewLine = vbCrLf
                 Try
                     '保存在文本中
                     PROJECTPARAMETER.WriteLine(PROJECT)
@@ -113,6 +116,7 @@ Public Class frmNew
                 Dim 其他参数文件 As New FileStream(Calc.AppPath & "参数文件\" & PROJECT & "\" & "其他参数.txt", FileMode.Create)
                 其他参数文件.Close()
                 Dim PARAMETER As New StreamWriter(Calc.AppPath & "参数文件\" & PROJECT & "\" & "其他参数.txt", True, Encoding.Default)
+                PARAMETER.NewLine = vbCrLf
                 Try
                     '保存在文本中
                     PARAMETER.WriteLine("未设置")

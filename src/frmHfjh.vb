@@ -72,9 +72,8 @@ Public Class frmHfjh
             x = Math.Cos((DEG(jxy) - cos) * Math.PI / 180) * hjjl1 + Cd1x
             y = Math.Sin((DEG(jxy) - cos) * Math.PI / 180) * hjjl1 + Cd1y
         End If
-        ' Acos yields NaN when the distances and the baseline cannot form a triangle. NaN is
-        ' recognised here by its Chinese-culture text.
-        If x.ToString = "非数字" Or y.ToString = "非数字" Then
+        ' Acos yields NaN when the distances and the baseline cannot form a triangle.
+        If Double.IsNaN(x) Or Double.IsNaN(y) Then
             MsgBox("输入的数据无法交会！", , "注意")
             Exit Sub
         Else

@@ -41,6 +41,7 @@ Partial Public Class frmJdQdAdd
             ' True appends to the file. WriteLine ends the record with the CrLf the list form
             ' splits on, and the encoding matches the one it reads with.
             Dim myStw As New IO.StreamWriter(AppPath & "参数文件\" & openFileName & "\平曲线参数.txt", True, System.Text.Encoding.Default)
+            myStw.NewLine = vbCrLf
             Try
                 myStw.WriteLine(startLc & "," & startX & "," & startY)
             Catch ex As Exception

@@ -33,6 +33,7 @@ Public Class frmJdZdAdd
             ' True appends, so each OK adds another X,Y line at the end of the file; pressing it
             ' twice stores the end point twice.
             Dim myreader As New System.IO.StreamWriter(myFileName, True, System.Text.Encoding.Default)
+            myreader.NewLine = vbCrLf
             Try
                 myreader.WriteLine(X & "," & Y)
             Catch

@@ -50,6 +50,7 @@ Public Class frmNewJD
             If lstIndex = 0 Then
                 Dim sw As StreamWriter = New StreamWriter(AppPath & "参数文件\" & openFileName & _
                 "\平曲线参数.txt", True, System.Text.Encoding.Default)
+                sw.NewLine = vbCrLf
                 Try
                     ' Field order: ID, X, Y, first transition length, second transition length,
                     ' radius.

@@ -37,6 +37,7 @@ Public Class frmSqxAdd
                 ' Append mode. Encoding.Default must match the readers of this file, which also
                 ' use Encoding.Default.
                 Dim Writer As New StreamWriter(Calc.AppPath + "参数文件\" + Calc.openFileName + "\竖曲线参数.txt", True, System.Text.Encoding.Default)
+                Writer.NewLine = vbCrLf
                 Try
                     Writer.WriteLine(strSqxLc + "," + strSqxGc + "," + strSqxr)
                 Catch

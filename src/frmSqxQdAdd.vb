@@ -22,6 +22,7 @@ Public Class frmSqxQdAdd
                     ' Opens in append mode, so the start point goes after existing lines and holds
                     ' two fields, not three.
                     Dim sw As StreamWriter = New StreamWriter(AppPath & "参数文件\" & openFileName & "\竖曲线参数.txt", True, System.Text.Encoding.Default)
+                    sw.NewLine = vbCrLf
                     Try
                         sw.WriteLine(SqxQdLc & "," & SqxQdGc)
                     Catch

@@ -18,6 +18,7 @@ Public Class frmSqxZdAdd
         If IsNumeric(zdlc) And (IsNumeric(zdgc)) Then
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
             Dim sw As New System.IO.StreamWriter(AppPath & "参数文件\" & openFileName & "\竖曲线参数.txt", True, System.Text.Encoding.Default)
+            sw.NewLine = vbCrLf
             Try
                 sw.WriteLine(zdlc & "," & zdgc)
             Catch

@@ -1,0 +1,59 @@
+Public Class 项目Tests
+    Implements IDisposable
+    Private 辅助 As New 测试辅助
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        辅助.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub 新建的项目在打开项目中列出()
+        辅助.新建项目("一号路")
+        辅助.新建项目("二号路")
+        Dim p As New frmProject
+        p.Show()
+        Assert.Equal({"一号路", "二号路"}, p.lstProject.Items.Cast(Of String).ToArray())
+        Assert.Equal({"新建项目成功！", "新建项目成功！"}, 辅助.消息.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub 交点法的起点交点终点读回为线形()
+        辅助.新建项目("一号路")
+        Calc.openFileName = "一号路"
+        Dim s As New frmPqxSelect
+        s.Show()
+        s.rbutJd.Checked = True
+        s.butPqxLxOK.PerformClick()
+        辅助.窗体(Of frmJdPqx).MenuItem6.PerformClick()
+        Dim q = 辅助.窗体(Of frmJdQdAdd)
+        q.txtJdQdLc.Text = "1000" : q.txtJdQdX.Text = "0" : q.txtJdQdY.Text = "0"
+        q.butJdQdOK.PerformClick()
+        Dim j = 辅助.窗体(Of frmNewJD)
+        j.txtJdAddJdh.Text = "JD1" : j.txtJdAddX.Text = "500" : j.txtJdAddY.Text = "0"
+        j.txtJdAddHqO.Text = "50" : j.txtJdAddHqT.Text = "50" : j.txtJdAddBj.Text = "300"
+        辅助.回答.Enqueue(DialogResult.No)
+        j.butJdAddOK.PerformClick()
+        Dim z = 辅助.窗体(Of frmJdZdAdd)
+        z.txtJdZdX.Text = "700" : z.txtJdZdY.Text = "346.410161514"
+        z.butJdZdOK.PerformClick()
+        Assert.Equal("1000,0,0" & vbCrLf & "JD1,500,0,50,50,300" & vbCrLf & "700,346.410161514" & vbCrLf,
+                     File.ReadAllText(Calc.AppPath & "参数文件/一号路/平曲线参数.txt"))
+        辅助.窗体(Of frmJdPqx).MenuItem5.PerformClick()
+        Calc.pdqx(1800, 0, 0)
+        Assert.Equal(666.32, Calc.x)
+        Assert.Equal(288.075, Calc.y)
+    End Sub
+
+    <Fact>
+    Public Sub 无法交会时只提示不给结果()
+        辅助.打开项目("一号路")
+        Dim h As New frmHfjh
+        h.Show()
+        h.CheHfjh.Checked = True
+        h.txtCdox.Text = "0" : h.txtCdoy.Text = "0" : h.txtCdtx.Text = "100" : h.txtCdty.Text = "0"
+        h.txtHjjlo.Text = "10" : h.txtHjjlt.Text = "10"
+        h.butHjjs.PerformClick()
+        Assert.Equal({"输入的数据无法交会！"}, 辅助.消息.ToArray())
+        Assert.Equal("", h.txtHjjgx.Text)
+    End Sub
+End Class
