@@ -25,6 +25,8 @@ Partial Class frmMain
         Me.mainMenu1 = New System.Windows.Forms.MainMenu
         Me.MenuItem1 = New System.Windows.Forms.MenuItem
         Me.MenuItem2 = New System.Windows.Forms.MenuItem
+        Me.MenuItem12 = New System.Windows.Forms.MenuItem
+        Me.MenuItem13 = New System.Windows.Forms.MenuItem
         Me.MenuItem3 = New System.Windows.Forms.MenuItem
         Me.MenuItem4 = New System.Windows.Forms.MenuItem
         Me.MenuItem5 = New System.Windows.Forms.MenuItem
@@ -120,6 +122,8 @@ Partial Class frmMain
         'MenuItem1
         '
         Me.MenuItem1.MenuItems.Add(Me.MenuItem2)
+        Me.MenuItem1.MenuItems.Add(Me.MenuItem12)
+        Me.MenuItem1.MenuItems.Add(Me.MenuItem13)
         Me.MenuItem1.MenuItems.Add(Me.MenuItem3)
         Me.MenuItem1.MenuItems.Add(Me.MenuItem4)
         Me.MenuItem1.Text = "项目"
@@ -127,6 +131,14 @@ Partial Class frmMain
         'MenuItem2
         '
         Me.MenuItem2.Text = "打开项目"
+        '
+        'MenuItem12
+        '
+        Me.MenuItem12.Text = "新建项目"
+        '
+        'MenuItem13
+        '
+        Me.MenuItem13.Text = "编辑项目"
         '
         'MenuItem3
         '
@@ -870,6 +882,8 @@ Partial Class frmMain
     Friend WithEvents Label27 As System.Windows.Forms.Label
     Friend WithEvents MenuItem10 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem9 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem12 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem13 As System.Windows.Forms.MenuItem
     Friend WithEvents txtFyhd As System.Windows.Forms.TextBox
     Friend WithEvents Label28 As System.Windows.Forms.Label
     Friend WithEvents txtFslmhd As System.Windows.Forms.TextBox

@@ -14,6 +14,8 @@ Public Class 测试辅助
     Private WithEvents 定时器 As New Timer With {.Interval = 50, .Enabled = True}
 
     Public Sub New()
+        ' 主窗体先显示，它的 Load 设好 AppPath，之后才换成临时目录。
+        主窗体.Show()
         Calc.AppPath = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString()) & "/"
         Directory.CreateDirectory(Calc.AppPath)
     End Sub
@@ -33,6 +35,12 @@ Public Class 测试辅助
             End If
         Next
     End Sub
+
+    Public ReadOnly Property 主窗体 As frmMain
+        Get
+            Return 轻松工程测量系统掌上版.My.MyProject.Forms.frmMain
+        End Get
+    End Property
 
     ''' <summary>用 frmNew 新建项目。</summary>
     Public Sub 新建项目(ByVal 名称 As String)

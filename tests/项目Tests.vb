@@ -17,6 +17,40 @@ Public Class 项目Tests
     End Sub
 
     <Fact>
+    Public Sub 新建项目和编辑项目菜单打开各自窗体()
+        辅助.主窗体.MenuItem12.PerformClick()
+        辅助.窗体(Of frmNew)()
+        辅助.主窗体.MenuItem13.PerformClick()
+        辅助.窗体(Of frmEdit)()
+    End Sub
+
+    <Fact>
+    Public Sub 编辑项目经数据选择到该项目的曲线列表()
+        辅助.新建项目("一号路")
+        辅助.新建项目("二号路")
+        File.WriteAllText(Calc.AppPath & "参数文件/二号路/平曲线参数.txt", "1000,0,0" & vbCrLf & "700,346.41" & vbCrLf)
+        File.WriteAllText(Calc.AppPath & "参数文件/二号路/竖曲线参数.txt", "1000,10" & vbCrLf & "1900,19" & vbCrLf)
+        For Each 平曲线 In {True, False}
+            辅助.主窗体.MenuItem13.PerformClick()
+            Dim ed = 辅助.窗体(Of frmEdit)()
+            ed.lstProject.SelectedItem = "二号路"
+            ed.butOk.PerformClick()
+            Dim ds = 辅助.窗体(Of frmDataSelect)()
+            If 平曲线 Then ds.rbutDataPqx.Checked = True Else ds.rbutDataSqx.Checked = True
+            ds.butDataNext.PerformClick()
+            If 平曲线 Then
+                Dim s = 辅助.窗体(Of frmPqxSelect)()
+                s.rbutJd.Checked = True
+                s.butPqxLxOK.PerformClick()
+                Assert.Equal({"1000,0,0", "700,346.41"}, 辅助.窗体(Of frmJdPqx).lstJdpqx.Items.Cast(Of String).ToArray())
+            Else
+                Assert.Equal({"1000,10", "1900,19"}, 辅助.窗体(Of frmSqx).lstSqx.Items.Cast(Of String).ToArray())
+            End If
+        Next
+        Assert.Equal("交点法", Calc.getTxt(Calc.AppPath & "参数文件/二号路/其他参数.txt", 0))
+    End Sub
+
+    <Fact>
     Public Sub 交点法的起点交点终点读回为线形()
         辅助.新建项目("一号路")
         Calc.openFileName = "一号路"
