@@ -51,6 +51,7 @@ Partial Public Class frmJdQdAdd
             End Try
             Cursor.Current = Cursors.Default
             If MsgBox("保存成功。点击'是'继续添加，点击'否'关闭本窗口并返回。", MsgBoxStyle.YesNo, "提示") = MsgBoxResult.Yes Then
+                lstIndex = 0
                 Dim formNewJD As New frmNewJD
                 formNewJD.Show()
                 Dispose()

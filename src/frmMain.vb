@@ -258,9 +258,8 @@ Public Class frmMain
 
         Else
 
-            ' Here list index 0 counts as no selection. A station with neither typed nor chosen
-            ' coordinates falls back to 0.
-            If comCz.SelectedIndex > 0 Then
+            ' A station with neither typed nor chosen coordinates falls back to 0.
+            If comCz.SelectedIndex >= 0 Then
                 xi = dxdX(comCz.SelectedIndex)
             Else
                 xi = 0
@@ -278,7 +277,7 @@ Public Class frmMain
 
         Else
 
-            If comCz.SelectedIndex > 0 Then
+            If comCz.SelectedIndex >= 0 Then
                 yi = dxdY(comCz.SelectedIndex)
             Else
                 yi = 0

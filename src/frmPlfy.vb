@@ -163,7 +163,7 @@ Public Class frmPlfy
         bc = txtPlBc.Text.Trim
 
         ' Typed station coordinates take precedence. Otherwise the selected station entry is used,
-        ' and index 0 or no selection gives 0.
+        ' and no selection gives 0.
         If frmMain.txtCzX.Text.Trim <> "" Then
             If Not IsNumeric(frmMain.txtCzX.Text.Trim) Then
                 MsgBox("测站X坐标必须为数字！", , "提示")
@@ -171,7 +171,7 @@ Public Class frmPlfy
             End If
             xi = frmMain.txtCzX.Text
         Else
-            If frmMain.comCz.SelectedIndex > 0 Then
+            If frmMain.comCz.SelectedIndex >= 0 Then
                 xi = dxdX(frmMain.comCz.SelectedIndex)
             Else
                 xi = 0
@@ -184,7 +184,7 @@ Public Class frmPlfy
             End If
             yi = frmMain.txtCzY.Text
         Else
-            If frmMain.comCz.SelectedIndex > 0 Then
+            If frmMain.comCz.SelectedIndex >= 0 Then
                 yi = dxdY(frmMain.comCz.SelectedIndex)
             Else
                 yi = 0

@@ -1,0 +1,165 @@
+''' <summary>
+''' 计算类工作：在一个小项目上按程序的按钮处理过程计算，期望值另行算出。
+''' 线形：起点 K1+000 (0,0) 向北，JD1 (500,0) R300 缓和曲线 50，K1+000 到 K1+301.6 为直线；
+''' 竖曲线：K1+000 高程 10，K1+500 高程 15 (R10000)，K2+000 高程 10，K1+100 设计高程 11。
+''' </summary>
+Public Class 计算Tests
+    Implements IDisposable
+    Private 辅助 As New 测试辅助
+    Private 主 As frmMain = 辅助.主窗体
+
+    Public Sub New()
+        辅助.打开项目("一号路", {"导线点参数", "D1,0,100", "D2,100,200"},
+                      {"平曲线参数", "1000,0,0", "JD1,500,0,50,50,300", "700,346.410161514"},
+                      {"竖曲线参数", "1000,10", "1500,15,10000", "2000,10"},
+                      {"其他参数", "交点法", "线性", "未设置", "未设置"})
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        辅助.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub 测站_后视方位角和距离()
+        主.comCz.SelectedIndex = 0
+        主.comHs.SelectedIndex = 1
+        主.butHsCalc.PerformClick()
+        Assert.Equal("45度00分00秒", 主.txtHsfwj.Text)
+        Assert.Equal("141.421", 主.txtHsjl.Text)
+        Assert.Equal("0", 主.txtCzX.Text)
+        Assert.Equal("100", 主.txtCzY.Text)
+    End Sub
+
+    <Fact>
+    Public Sub 放样_中桩和边桩_保存()
+        主.TabControl1.SelectedIndex = 1
+        主.comCz.SelectedIndex = 0
+        主.txtFyLc.Text = "1100"
+        主.cboxFy.Text = "中桩"
+        主.butFyCalc.PerformClick()
+        Assert.Equal({"100.000", "0.000", "315度00分00秒", "141.421", "0度00分00秒", "11"},
+                     {主.txtFyX.Text, 主.txtFyY.Text, 主.txtFyfwj.Text, 主.txtFyjl.Text, 主.txtFyQxfwj.Text, 主.txtFygc.Text})
+        主.butFySave.PerformClick()
+        Assert.StartsWith("放样里程1100,夹角中,偏距0,方位角315度00分00秒,距离141.421,X：100.000,Y：0.000,设计高程11,切线方位角0度00分00秒,保存时间",
+                          File.ReadAllText(Calc.AppPath & "保存数据/一号路放样数据.txt"))
+        主.cboxFy.Text = "右边桩"
+        主.txtFyPj.Text = "10"
+        主.butFyCalc.PerformClick()
+        Assert.Equal({"100.000", "10.000", "318度00分46秒", "134.536"}, {主.txtFyX.Text, 主.txtFyY.Text, 主.txtFyfwj.Text, 主.txtFyjl.Text})
+        主.cboxFy.Text = "左边桩"
+        主.butFyCalc.PerformClick()
+        Assert.Equal({"100.000", "-10.000"}, {主.txtFyX.Text, 主.txtFyY.Text})
+    End Sub
+
+    <Fact>
+    Public Sub 放样_里程为空或非数字时提示()
+        主.TabControl1.SelectedIndex = 1
+        主.txtFyLc.Text = ""
+        主.butFyCalc.PerformClick()
+        主.txtFyLc.Text = "K1+100"
+        主.butFyCalc.PerformClick()
+        主.txtFyLc.Text = "1100"
+        主.cboxFy.Text = "右边桩"
+        主.txtFyPj.Text = ""
+        主.butFyCalc.PerformClick()
+        Assert.Equal({"放样里程不能为空！", "放样里程必须为数字！", "偏距不能为空！"}, 辅助.消息.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub 断链_里程换算和断链内的桩号()
+        辅助.打开项目("二号路", {"断链参数", "1200,1250"},
+                      {"平曲线参数", "1000,0,0", "JD1,500,0,50,50,300", "700,346.410161514"},
+                      {"其他参数", "交点法", "线性", "未设置", "未设置"})
+        主.TabControl1.SelectedIndex = 1
+        主.txtFyLc.Text = "1300"
+        主.cboxFy.Text = "中桩"
+        主.butFyCalc.PerformClick()
+        Assert.Equal({"250.000", "0.000"}, {主.txtFyX.Text, 主.txtFyY.Text})
+        主.txtFyLc.Text = "1220"
+        主.butFyCalc.PerformClick()
+        Assert.Equal({"桩号不存在，请检查断链数据！"}, 辅助.消息.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub 反算_里程偏距设计高程_保存()
+        主.TabControl1.SelectedIndex = 2
+        主.txtFsX.Text = "100"
+        主.txtFsY.Text = "5"
+        主.txtFsscgc.Text = "12"
+        主.butFsCalc.PerformClick()
+        Assert.Equal({"K1+100.000", "右5.000米", "11.000", "挖1.000米"}, {主.txtFslc.Text, 主.txtFspj.Text, 主.txtFssjgc.Text, 主.txtTwgd.Text})
+        主.butFsSave.PerformClick()
+        Assert.StartsWith("X：100,Y：5,Z：12,反算里程K1+100.000,偏距右5.000米,设计高程11.000,填挖高度挖1.000米,",
+                          File.ReadAllText(Calc.AppPath & "保存数据/一号路反算数据.txt"))
+    End Sub
+
+    <Fact>
+    Public Sub 批量放样_前进两步后退一步_超出范围提示()
+        主.txtCzX.Text = "0"
+        主.txtCzY.Text = "100"
+        主.MenuItem9.PerformClick()
+        Dim p = 辅助.窗体(Of frmPlfy)()
+        p.txtPlqd.Text = "1100" : p.txtPlzd.Text = "1200" : p.txtPlBc.Text = "20"
+        p.butFyNext.PerformClick()
+        p.butFyNext.PerformClick()
+        p.butFyNext.PerformClick()
+        Assert.StartsWith("K1+140.000 中桩 ", p.txtFyjg.Text)
+        p.butPlFrort.PerformClick()
+        Assert.StartsWith("K1+120.000 中桩 方位角：", p.txtFyjg.Text)
+        Assert.Contains(" X：120.000 Y：0.000 切线方位角：0度00分00秒 设计高程：11.2", p.txtFyjg.Text)
+        p.txtPlqd.Text = "900"
+        p.butFyNext.PerformClick()
+        Assert.Equal({"计算起点里程超出计算范围！"}, 辅助.消息.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub 结构物角点_直线上四个角点()
+        主.txtCzX.Text = "0"
+        主.txtCzY.Text = "100"
+        主.MenuItem10.PerformClick()
+        Dim j = 辅助.窗体(Of frmJgwfy)()
+        j.txtJfyLc.Text = "1100" : j.txtJfyKq.Text = "5" : j.txtJfyKh.Text = "5" : j.txtJfyZz.Text = "3" : j.txtJfyZy.Text = "3"
+        j.butJfyCalc.PerformClick()
+        Dim 行 = Split(j.txtJfyJg.Text, vbNewLine)
+        Assert.Equal("左前点  方位角：315度33分03秒  距离：147.085  X坐标：105.000  Y坐标：-3.000", 行(0))
+        Assert.EndsWith("X坐标：105.000  Y坐标：3.000", 行(1))
+        Assert.EndsWith("X坐标：95.000  Y坐标：-3.000", 行(2))
+        Assert.EndsWith("X坐标：95.000  Y坐标：3.000", 行(3))
+    End Sub
+
+    <Fact>
+    Public Sub 后方交会_测站坐标_返回交给测站()
+        主.MenuItem6.PerformClick()
+        Dim h = 辅助.窗体(Of frmHfjh)()
+        h.CheHfjh.Checked = True
+        h.txtCdox.Text = "0" : h.txtCdoy.Text = "0" : h.txtCdtx.Text = "100" : h.txtCdty.Text = "0"
+        h.txtHjjlo.Text = "60" : h.txtHjjlt.Text = "80"
+        h.butHjjs.PerformClick()
+        Assert.Equal({"36.000", "48.000"}, {h.txtHjjgx.Text, h.txtHjjgy.Text})
+        h.butHjBack.PerformClick()
+        Assert.Equal({"36", "48"}, {主.txtCzX.Text, 主.txtCzY.Text})
+    End Sub
+
+    <Fact>
+    Public Sub 坐标正算()
+        主.txtCzX.Text = "0"
+        主.txtCzY.Text = "100"
+        主.MenuItem7.PerformClick()
+        Dim z = 辅助.窗体(Of frmZbzs)()
+        z.txtZbzsjj.Text = "45" : z.txtZbzsjl.Text = "10"
+        z.butZbzsCalc.PerformClick()
+        Assert.Equal({"7.071", "107.071"}, {z.txtZbzsx.Text, z.txtZbzsy.Text})
+    End Sub
+
+    <Fact>
+    Public Sub 桥台锥坡_测点离坡面的横向和里程方向距离()
+        主.MenuItem8.PerformClick()
+        Dim zp = 辅助.窗体(Of frmZp)()
+        zp.txtPdlc.Text = "1100" : zp.txtPdgc.Text = "20" : zp.txtJzkd.Text = "5" : zp.txtZpsc.Text = "1.5" : zp.txtZpsd.Text = "1"
+        zp.butZpNext.PerformClick()
+        Dim f = 辅助.窗体(Of frmZpfy)()
+        f.txtZpx.Text = "101" : f.txtZpy.Text = "6" : f.txtZpz.Text = "18"
+        f.butZpfyCalc.PerformClick()
+        Assert.Equal({"外移2米", "里程增大0.323米"}, {f.txtZpjgcz.Text, f.txtZpjgdz.Text})
+    End Sub
+End Class
