@@ -14,13 +14,12 @@ Public Class frmSqx
         fs.Close()
         Calc.lstIndex = -1
         ' An empty file has no start point, so the start-point form opens. Otherwise frmSqxAdd
-        ' opens with Calc.lstIndex = 0.
+        ' opens with Calc.lstIndex = -1 and appends.
         If readerdata0 = "" Then
             Dim Frm As New frmSqxQdAdd
             Frm.Show()
             Dispose()
         Else
-            Calc.lstIndex = 0
             Dim Frm As New frmSqxAdd
             Frm.Show()
             Dispose()

@@ -79,6 +79,45 @@ Public Class 项目Tests
     End Sub
 
     <Fact>
+    Public Sub 交点法删除交点后列表与文件一致()
+        辅助.新建项目("一号路")
+        Calc.openFileName = "一号路"
+        File.WriteAllText(Calc.AppPath & "参数文件/一号路/平曲线参数.txt", "1000,0,0" & vbCrLf & "JD1,500,0,50,50,300" & vbCrLf & "JD2,600,100,0,0,200" & vbCrLf & "700,346.41" & vbCrLf)
+        Dim l As New frmJdPqx
+        l.Show()
+        l.lstJdpqx.SelectedIndex = 1
+        l.MenuItem3.PerformClick()
+        Assert.Equal({"1000,0,0", "JD2,600,100,0,0,200", "700,346.41"}, l.lstJdpqx.Items.Cast(Of String).ToArray())
+        l.lstJdpqx.SelectedIndex = 0
+        l.MenuItem3.PerformClick()
+        Assert.Equal({"确认删除当前交点吗？", "起点不能删除，只能修改！"}, 辅助.消息.Skip(1).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub 竖曲线起点变坡点终点按顺序写入()
+        辅助.新建项目("一号路")
+        Calc.openFileName = "一号路"
+        Dim l As New frmSqx
+        l.Show()
+        l.MenuItem6.PerformClick()
+        Dim q = 辅助.窗体(Of frmSqxQdAdd)()
+        q.txtQdlc.Text = "1000" : q.txtQdgc.Text = "10"
+        辅助.回答.Enqueue(DialogResult.No)
+        q.butOk.PerformClick()
+        辅助.窗体(Of frmSqx).MenuItem6.PerformClick()
+        Dim a = 辅助.窗体(Of frmSqxAdd)()
+        a.txtSqxLcAdd.Text = "1500" : a.txtSqxGcAdd.Text = "15" : a.txtSqxBjAdd.Text = "10000"
+        辅助.回答.Enqueue(DialogResult.No)
+        a.butSqxAddOk.PerformClick()
+        Dim z = 辅助.窗体(Of frmSqxZdAdd)()
+        z.txtZdlc.Text = "2000" : z.txtZdgc.Text = "10"
+        z.butOk.PerformClick()
+        Assert.Equal({"1000,10", "1500,15,10000", "2000,10"}, 辅助.窗体(Of frmSqx).lstSqx.Items.Cast(Of String).ToArray())
+        辅助.窗体(Of frmSqx).MenuItem5.PerformClick()
+        Assert.Equal(11.0, Calc.jsgc(1100, 0))
+    End Sub
+
+    <Fact>
     Public Sub 无法交会时只提示不给结果()
         辅助.打开项目("一号路")
         Dim h As New frmHfjh
