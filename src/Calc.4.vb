@@ -181,7 +181,7 @@ Partial Module Calc
                     ' Left means bdstyh < 0, so an offset of exactly 0 uses the right-side tables.
                     If tw < 0 Then
                         If bdstyh < 0 Then  '左侧填方
-                            For ai = 1 To bi
+                            For ai = 1 To tzi
                                 ' This is linear interpolation between two stations of the left
                                 ' fill table. Example: tzk 100 and 200 with tzko 1 and 3 give
                                 ' yzkdo = 1 + (3 − 1) / 100 × 50 = 2 at k = 150. Only intervals
@@ -865,7 +865,7 @@ Partial Module Calc
                         ' uses the right-side tables.
                         If tw < 0 Then
                             If bdstyh < 0 Then  '左侧填方
-                                For ai = 1 To bi
+                                For ai = 1 To tzi
                                     ' Left fill interpolation: if k lies in no interval, the yz
                                     ' values keep whatever they held before. When k is on a shared
                                     ' station, the later interval wins.

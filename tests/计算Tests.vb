@@ -94,6 +94,26 @@ Public Class 计算Tests
     End Sub
 
     <Fact>
+    Public Sub 反算_左幅填方移桩()
+        ' 无超高数据时边坡处设计高程即中桩高程 12.5，填 2.5；移桩 = 12 − 坡率 × 2.5。
+        Dim 补零 = ",0,0,0,0,0,0,0,0,0"
+        辅助.打开项目("三号路", {"平曲线参数", "1000,0,0", "JD1,500,0,50,50,300", "700,346.410161514"},
+                      {"竖曲线参数", "1000,10", "1500,15,10000", "2000,10"},
+                      {"其他参数", "交点法", "线性", "1", "1"},
+                      {"左幅填方参数", "1000,0,2,2500,0,2" & 补零}, {"右幅填方参数", "1000,0,1.5,2500,0,1.5" & 补零})
+        主.TabControl1.SelectedIndex = 2
+        主.txtFsX.Text = "250"
+        主.txtFsY.Text = "12"
+        主.txtFsscgc.Text = "10"
+        主.butFsCalc.PerformClick()
+        Dim 右 = {主.txtFspj.Text, 主.txtTwgd.Text, 主.txtFsyz.Text}
+        主.txtFsY.Text = "-12"
+        主.butFsCalc.PerformClick()
+        Assert.Equal({"右12.000米", "填2.500米", "内移8.250米"}, 右)
+        Assert.Equal({"左12.000米", "填2.500米", "内移7.000米"}, {主.txtFspj.Text, 主.txtTwgd.Text, 主.txtFsyz.Text})
+    End Sub
+
+    <Fact>
     Public Sub 批量放样_前进两步后退一步_超出范围提示()
         主.txtCzX.Text = "0"
         主.txtCzY.Text = "100"
