@@ -106,10 +106,9 @@ Public Class 计算Tests
         主.txtFsY.Text = "12"
         主.txtFsscgc.Text = "10"
         主.butFsCalc.PerformClick()
-        Dim 右 = {主.txtFspj.Text, 主.txtTwgd.Text, 主.txtFsyz.Text}
+        Assert.Equal({"右12.000米", "填2.500米", "内移8.250米"}, {主.txtFspj.Text, 主.txtTwgd.Text, 主.txtFsyz.Text})
         主.txtFsY.Text = "-12"
         主.butFsCalc.PerformClick()
-        Assert.Equal({"右12.000米", "填2.500米", "内移8.250米"}, 右)
         Assert.Equal({"左12.000米", "填2.500米", "内移7.000米"}, {主.txtFspj.Text, 主.txtTwgd.Text, 主.txtFsyz.Text})
     End Sub
 
