@@ -246,9 +246,7 @@ Partial Module Calc
         Try
             If System.IO.File.Exists(AppPath + "参数文件\" + openFileName + "\导线点参数.txt") Then
                 Dim aFileStream As New System.IO.FileStream(AppPath + "参数文件\" + openFileName + "\导线点参数.txt", System.IO.FileMode.Open)
-                ' This file alone is read as ASCII, so any non-ASCII byte in a point name comes
-                ' back as '?'.
-                Dim aStreamReader As New System.IO.StreamReader(aFileStream, System.Text.Encoding.ASCII)
+                Dim aStreamReader As New System.IO.StreamReader(aFileStream, System.Text.Encoding.Default)
                 Dim temp() As String
                 Dim n As Integer
                 temp = Split(aStreamReader.ReadToEnd().ToString(), vbCrLf)
@@ -400,9 +398,9 @@ Partial Module Calc
                             jdy(i) = CDbl(arr(2))
                             jdlo(i) = CDbl(arr(3))
                             jdlt(i) = CDbl(arr(4))
-                            ' A zero spiral length becomes 1e-6 so that the series below, which
-                            ' divide by powers of the spiral length, stay finite. The curve then
-                            ' has spirals 1e-6 long.
+                            ' A zero spiral length becomes 1e-6 so that jszb, which divides by
+                            ' the element length, stays finite. The curve then has spirals 1e-6
+                            ' long.
                             If jdlo(i) = 0 Then jdlo(i) = 0.000001
                             If jdlt(i) = 0 Then jdlt(i) = 0.000001
                             jdr(i) = CDbl(arr(5))
@@ -432,8 +430,8 @@ Partial Module Calc
                             tanT1 = jdlt(1) * jdlt(1) / (24 * Math.Abs(jdr(1))) - Math.Pow(jdlt(1), 4) / (2688 * Math.Pow(Math.Abs(jdr(1)), 3))
                         End If
                         If alfa > 90 Then
-                            tanL2 = jdlo(1) / 2 - Math.Pow(jdlo(1), 3) / (240 * Math.Abs(Math.Abs(jdr(1))) * Math.Abs(Math.Abs(jdr(1)))) + Math.Pow(jdlo(1), 5) / (34560 * Math.Pow(jdlo(1), 4)) - Math.Pow(jdlo(1), 7) / (8386560 * Math.Pow(jdlo(1), 6)) + Math.Pow(jdlo(1), 9) / (315850752000 / 100 * Math.Pow(jdlo(1), 8)) - Math.Pow(jdlo(1), 11) / (1716741734000 * Math.Pow(jdlo(1), 10))
-                            tanT2 = jdlt(1) / 2 - Math.Pow(jdlt(1), 3) / (240 * Math.Abs(Math.Abs(jdr(1))) * Math.Abs(Math.Abs(jdr(1)))) + Math.Pow(jdlt(1), 5) / (34560 * Math.Pow(jdlt(1), 4)) - Math.Pow(jdlt(1), 7) / (8386560 * Math.Pow(jdlt(1), 6)) + Math.Pow(jdlt(1), 9) / (315850752000 / 100 * Math.Pow(jdlt(1), 8)) - Math.Pow(jdlt(1), 11) / (1716741734000 * Math.Pow(jdlt(1), 10))
+                            tanL2 = jdlo(1) / 2 - Math.Pow(jdlo(1), 3) / (240 * Math.Abs(Math.Abs(jdr(1))) * Math.Abs(Math.Abs(jdr(1)))) + Math.Pow(jdlo(1), 5) / (34560 * Math.Pow(Math.Abs(jdr(1)), 4)) - Math.Pow(jdlo(1), 7) / (8386560 * Math.Pow(Math.Abs(jdr(1)), 6)) + Math.Pow(jdlo(1), 9) / (315850752000 / 100 * Math.Pow(Math.Abs(jdr(1)), 8)) - Math.Pow(jdlo(1), 11) / (1716741734000 * Math.Pow(Math.Abs(jdr(1)), 10))
+                            tanT2 = jdlt(1) / 2 - Math.Pow(jdlt(1), 3) / (240 * Math.Abs(Math.Abs(jdr(1))) * Math.Abs(Math.Abs(jdr(1)))) + Math.Pow(jdlt(1), 5) / (34560 * Math.Pow(Math.Abs(jdr(1)), 4)) - Math.Pow(jdlt(1), 7) / (8386560 * Math.Pow(Math.Abs(jdr(1)), 6)) + Math.Pow(jdlt(1), 9) / (315850752000 / 100 * Math.Pow(Math.Abs(jdr(1)), 8)) - Math.Pow(jdlt(1), 11) / (1716741734000 * Math.Pow(Math.Abs(jdr(1)), 10))
                         Else
                             ' Tangent offset of each spiral: Ls/2 - Ls³/(240R²). Example: Ls 100
                             ' and R 500 give 50 - 0.0167 = 49.9833.
@@ -468,8 +466,8 @@ Partial Module Calc
                                 tanT1 = jdlt(i) * jdlt(i) / (24 * Math.Abs(jdr(i))) - Math.Pow(jdlt(i), 4) / (2688 * Math.Pow(Math.Abs(jdr(i)), 3))
                             End If
                             If alfa > 90 Then
-                                tanL2 = jdlo(i) / 2 - Math.Pow(jdlo(i), 3) / (240 * Math.Abs(Math.Abs(jdr(i))) * Math.Abs(Math.Abs(jdr(i)))) + Math.Pow(jdlo(i), 5) / (34560 * Math.Pow(jdlo(i), 4)) - Math.Pow(jdlo(i), 7) / (8386560 * Math.Pow(jdlo(i), 6)) + Math.Pow(jdlo(i), 9) / (315850752000 / 100 * Math.Pow(jdlo(i), 8)) - Math.Pow(jdlo(i), 11) / (1716741734000 * Math.Pow(jdlo(i), 10))
-                                tanT2 = jdlt(i) / 2 - Math.Pow(jdlt(i), 3) / (240 * Math.Abs(Math.Abs(jdr(i))) * Math.Abs(Math.Abs(jdr(i)))) + Math.Pow(jdlt(i), 5) / (34560 * Math.Pow(jdlt(i), 4)) - Math.Pow(jdlt(i), 7) / (8386560 * Math.Pow(jdlt(i), 6)) + Math.Pow(jdlt(i), 9) / (315850752000 / 100 * Math.Pow(jdlt(i), 8)) - Math.Pow(jdlt(i), 11) / (1716741734000 * Math.Pow(jdlt(i), 10))
+                                tanL2 = jdlo(i) / 2 - Math.Pow(jdlo(i), 3) / (240 * Math.Abs(Math.Abs(jdr(i))) * Math.Abs(Math.Abs(jdr(i)))) + Math.Pow(jdlo(i), 5) / (34560 * Math.Pow(Math.Abs(jdr(i)), 4)) - Math.Pow(jdlo(i), 7) / (8386560 * Math.Pow(Math.Abs(jdr(i)), 6)) + Math.Pow(jdlo(i), 9) / (315850752000 / 100 * Math.Pow(Math.Abs(jdr(i)), 8)) - Math.Pow(jdlo(i), 11) / (1716741734000 * Math.Pow(Math.Abs(jdr(i)), 10))
+                                tanT2 = jdlt(i) / 2 - Math.Pow(jdlt(i), 3) / (240 * Math.Abs(Math.Abs(jdr(i))) * Math.Abs(Math.Abs(jdr(i)))) + Math.Pow(jdlt(i), 5) / (34560 * Math.Pow(Math.Abs(jdr(i)), 4)) - Math.Pow(jdlt(i), 7) / (8386560 * Math.Pow(Math.Abs(jdr(i)), 6)) + Math.Pow(jdlt(i), 9) / (315850752000 / 100 * Math.Pow(Math.Abs(jdr(i)), 8)) - Math.Pow(jdlt(i), 11) / (1716741734000 * Math.Pow(Math.Abs(jdr(i)), 10))
                             Else
                                 tanL2 = jdlo(i) / 2 - Math.Pow(jdlo(i), 3) / (240 * Math.Abs(Math.Abs(jdr(i))) * Math.Abs(Math.Abs(jdr(i))))
                                 tanT2 = jdlt(i) / 2 - Math.Pow(jdlt(i), 3) / (240 * Math.Abs(Math.Abs(jdr(i))) * Math.Abs(Math.Abs(jdr(i))))
@@ -734,9 +732,9 @@ Partial Module Calc
                         cf(i) = arr(1) / 100
                         cu(i) = arr(2) / 100
                         ' cz is 0 when the two averages are equal.
-                        If ((cf(i) + arr(4)) / 2) = ((cu(i) + arr(5)) / 2) Then
+                        If ((cf(i) + arr(4) / 100) / 2) = ((cu(i) + arr(5) / 100) / 2) Then
                             cz(i) = 0
-                        ElseIf ((cf(i) + arr(4)) / 2) > ((cu(i) + arr(5)) / 2) Then
+                        ElseIf ((cf(i) + arr(4) / 100) / 2) > ((cu(i) + arr(5) / 100) / 2) Then
                             cz(i) = 2 '左坡
                         Else
                             cz(i) = 1 '右破

@@ -45,6 +45,9 @@ Partial Module Calc
         f = x - d
         m = Math.Floor(f * 60)
         s = (f - m / 60) * 3600
+        ' Seconds that round up to 60 carry into the minutes, and 60 minutes into the degrees.
+        If s >= 59.5 Then m = m + 1 : s = 0
+        If m = 60 Then d = d + 1 : m = 0
         ' Packs as d.mmss rounded to four decimals, so 30.5 gives 30.3.
         DMS = Math.Floor((d + m / 100 + s / 10000 + 0.00005) * 10000) / 10000
     End Function
@@ -54,6 +57,8 @@ Partial Module Calc
         f = x - d
         m = Math.Floor(f * 60)
         s = (f - m / 60) * 3600
+        If s >= 59.995 Then m = m + 1 : s = 0
+        If m = 60 Then d = d + 1 : m = 0
         DMS_xs = Math.Floor((d + m / 100 + s / 10000 + 0.0000005) * 1000000) / 1000000
     End Function
 

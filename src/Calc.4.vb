@@ -6,8 +6,8 @@ Partial Module Calc
         ' Finds the chainage and offset of the point (fx, fy) against the alignment. It then
         ' writes chainage, left/right offset, design elevation, cut/fill height and slope-edge
         ' shift to frmMain. All parameters are ByVal, so the reassignments below never reach the
-        ' caller. Any exception ends the routine through the empty Catch with no message: boxes
-        ' written before the failure show new values, and the rest keep their old text.
+        ' caller. Any exception ends the routine with a message: boxes written before the
+        ' failure show new values, and the rest keep their old text.
         Try
             Dim bspace As Double, x1 As Double, x2 As Double, y1 As Double, y2 As Double
             ' bcurlcf also holds the chainage for the break adjustment in the converged branch.
@@ -81,7 +81,7 @@ Partial Module Calc
             ' and fwj. Otherwise it starts at the first point of the chosen segment.
             If i > 0 Then
                 x = sx(i - 1) : y = sy(i - 1)
-                k = slc(i - 1) : o = sn(i - 1) : fwj = sn(i - 1)
+                k = slc(i - 1) : o = DEG(sn(i - 1)) : fwj = sn(i - 1)
             End If
             '-------------------------求fx,fy方向位置
             Do
@@ -1474,9 +1474,11 @@ Partial Module Calc
                     End If
                 Next
                 i = i + 1
-            Loop
+            Loop Until i > zbiii + 100
+            ' Only a point that never converges leaves the loop by the pass count.
+            If i > zbiii + 100 Then MsgBox("测点无法反算到线路上！", MsgBoxStyle.OkOnly, "提示")
         Catch
-
+            MsgBox("反算出错！", MsgBoxStyle.OkOnly, "错误")
         End Try
     End Sub
 

@@ -78,9 +78,9 @@ Partial Module Calc
             jsgc = iCalc
         ElseIf cglxCalc = 0 Then
             ' Linear interpolation of crossfall between ck stations. The interval is half-open, so
-            ' k = ck(ccc) matches no station.
+            ' a shared station belongs to the later interval; the last interval also takes ck(ccc).
             For m = 1 To ccc  '直线超高
-                If k >= ck(m - 1) And k < ck(m) Then
+                If k >= ck(m - 1) And (k < ck(m) Or (m = ccc And k = ck(m))) Then
                     If d < 0 Then
                         sQx_lu = (cf(m) - cf(m - 1)) / (ck(m) - ck(m - 1)) * (k - ck(m - 1)) + cf(m - 1)
                         If cz(m - 1) > -1 Then
@@ -122,7 +122,7 @@ Partial Module Calc
             ' Cubic transition: crossfall = start + Δ·(3t² - 2t³), where t is the fraction of the
             ' interval. At t = 0.5 half of Δ has been applied.
             For m = 1 To ccc
-                If k >= ck(m - 1) And k <= ck(m) Then
+                If k >= ck(m - 1) And (k < ck(m) Or (m = ccc And k = ck(m))) Then
                     If d < 0 Then
                         sQx_lu = (cf(m) - cf(m - 1)) * ((k - ck(m - 1)) ^ 2) / ((ck(m) - ck(m - 1)) ^ 3) * _
                                  (3 * (ck(m) - ck(m - 1)) - 2 * (k - ck(m - 1))) + cf(m - 1)
@@ -514,7 +514,7 @@ Partial Module Calc
                 fsw = New FileStream(strSourceFile, FileMode.Create)
                 fsw.Close()
 
-                swr = New StreamWriter(strSourceFile, True)
+                swr = New StreamWriter(strSourceFile, True, System.Text.Encoding.Default)
                 swr.NewLine = vbCrLf
 
 

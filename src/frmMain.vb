@@ -449,7 +449,7 @@ Public Class frmMain
 
         ' fx, fy and cgc set above are not local. They are what this call works from, so they must
         ' be assigned before it.
-        jsfs(slc(0), sn(0), sx(0), sy(0), sn(0))
+        jsfs(slc(0), DEG(sn(0)), sx(0), sy(0), sn(0))
 
         butFsSave.Enabled = True
     End Sub

@@ -18,8 +18,9 @@ Public Class 测试辅助
         主窗体.Show()
         Calc.AppPath = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString()) & "/"
         Directory.CreateDirectory(Calc.AppPath)
-        ' 如同程序刚启动，还没有读过断链。
+        ' 如同程序刚启动，还没有读过断链和超高。
         Calc.bDl = False
+        Calc.ccc = 0 : Calc.cgkdi = 0
     End Sub
 
     Private Sub 定时器_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles 定时器.Tick

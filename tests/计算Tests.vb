@@ -9,7 +9,7 @@ Public Class 计算Tests
     Private 主 As frmMain = 辅助.主窗体
 
     Public Sub New()
-        辅助.打开项目("一号路", {"导线点参数", "D1,0,100", "D2,100,200"},
+        辅助.打开项目("一号路", {"导线点参数", "D1,0,100", "导2,100,200"},
                       {"平曲线参数", "1000,0,0", "JD1,500,0,50,50,300", "700,346.410161514"},
                       {"竖曲线参数", "1000,10", "1500,15,10000", "2000,10"},
                       {"其他参数", "交点法", "线性", "未设置", "未设置"})
@@ -21,6 +21,7 @@ Public Class 计算Tests
 
     <Fact>
     Public Sub 测站_后视方位角和距离()
+        主.TabControl1.SelectedIndex = 0
         主.comCz.SelectedIndex = 0
         主.comHs.SelectedIndex = 1
         主.butHsCalc.PerformClick()
@@ -28,6 +29,14 @@ Public Class 计算Tests
         Assert.Equal("141.421", 主.txtHsjl.Text)
         Assert.Equal("0", 主.txtCzX.Text)
         Assert.Equal("100", 主.txtCzY.Text)
+        Assert.Equal("导2", 主.comHs.Text)
+    End Sub
+
+    <Fact>
+    Public Sub 角度_秒数进位到分和度()
+        Assert.Equal(30.01, Calc.DMS(30 + 59.7 / 3600))
+        Assert.Equal(31.0, Calc.DMS(30 + 59 / 60 + 59.8 / 3600))
+        Assert.Equal(30.01, Calc.DMS_xs(30 + 59.996 / 3600))
     End Sub
 
     <Fact>
@@ -110,6 +119,63 @@ Public Class 计算Tests
         主.txtFsY.Text = "-12"
         主.butFsCalc.PerformClick()
         Assert.Equal({"左12.000米", "填2.500米", "内移7.000米"}, {主.txtFspj.Text, 主.txtTwgd.Text, 主.txtFsyz.Text})
+    End Sub
+
+    <Fact>
+    Public Sub 反算_线元起点方位角带分秒()
+        ' 起点方位角 30°30′，测点在其右侧垂直于 30.3° 方向 10 米处：里程 1000 + 10·cos89.8°。
+        辅助.打开项目("四号路", {"平曲线参数", "1000,1100,0,0,30.3,0,0", "1100,1200,86.163,50.754,30.3,0,0"},
+                      {"竖曲线参数", "1000,10", "1500,15,10000", "2000,10"},
+                      {"其他参数", "积木法", "线性", "未设置", "未设置"})
+        主.TabControl1.SelectedIndex = 2
+        主.txtFsX.Text = "-5.0453"
+        主.txtFsY.Text = "8.6340"
+        主.txtFsscgc.Text = "10"
+        主.butFsCalc.PerformClick()
+        Assert.Equal({"K1+000.035", "右10.000米"}, {主.txtFslc.Text, 主.txtFspj.Text})
+    End Sub
+
+    <Fact>
+    Public Sub 反算_测点无法反算或数据不全时提示()
+        主.TabControl1.SelectedIndex = 2
+        主.txtFsX.Text = "-10"
+        主.txtFsY.Text = "5"
+        主.txtFsscgc.Text = "10"
+        主.butFsCalc.PerformClick()
+        Assert.Equal({"测点无法反算到线路上！"}, 辅助.消息.ToArray())
+        辅助.打开项目("五号路", {"平曲线参数", "1000,0,0", "JD1,500,0,50,50,300", "700,346.410161514"},
+                      {"竖曲线参数", "1000,10"}, {"其他参数", "交点法", "线性", "未设置", "未设置"})
+        主.txtFsX.Text = "100"
+        主.butFsCalc.PerformClick()
+        Assert.Equal({"反算出错！"}, 辅助.消息.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub 放样_转角大于90度的交点()
+        ' R60、缓和曲线 80、转角 120°：切线长按回旋线精确积分为 150.915，K1+300 在出口直线上。
+        辅助.打开项目("六号路", {"平曲线参数", "1000,0,0", "JD1,200,0,80,80,60", "100,173.205080757"},
+                      {"其他参数", "交点法", "线性", "未设置", "未设置"})
+        Calc.pdqx(1300, 0, 0)
+        Assert.Equal({101.917, 169.884}, {Calc.x, Calc.y})
+    End Sub
+
+    <Fact>
+    Public Sub 放样_超高_终点桩号_中间桩号_左右坡度不同()
+        ' 行车道 6 米、路肩 1 米（坡度 4%），中桩设计高程 11；右边桩 5 米加 5 × 横坡。
+        Dim 宽度 = {"超高宽度参数", "1000,1300,0,7,7,1,1,7,7,1,1,4"}
+        主.TabControl1.SelectedIndex = 1
+        For Each 例 In {({"线性", "1000,2,2,1100,2,2", "5", "11.1"}), ({"三次", "1000,2,2,1100,2,2|1100,2,2,1200,2,2", "5", "11.1"}),
+                       ({"线性", "1000,3,2,1200,2,3", "7", "11.19"})}
+            ' 最后一例：两侧平均坡度相同，路肩取 4%：11 + 0.025 × 6 + 0.04 × 1。
+            辅助.打开项目("七号路" & 例(0) & 例(2), 宽度, {"超高参数"}.Concat(Split(例(1), "|")).ToArray(),
+                          {"平曲线参数", "1000,0,0", "JD1,500,0,50,50,300", "700,346.410161514"},
+                          {"竖曲线参数", "1000,10", "1500,15,10000", "2000,10"}, {"其他参数", "交点法", 例(0), "未设置", "未设置"})
+            主.txtFyLc.Text = "1100"
+            主.cboxFy.Text = "右边桩"
+            主.txtFyPj.Text = 例(2)
+            主.butFyCalc.PerformClick()
+            Assert.Equal(例(3), 主.txtFygc.Text)
+        Next
     End Sub
 
     <Fact>
