@@ -16,6 +16,12 @@ Public Class frmNew
             MsgBox("项目名称不能为空！", , "注意")
             Exit Sub
         End If
+        ' The name becomes a folder under 参数文件, so a separator or any character a folder name
+        ' cannot hold is refused before anything is written.
+        If PROJECT.IndexOfAny(Path.GetInvalidFileNameChars()) >= 0 Or PROJECT.Contains("\") Then
+            MsgBox("项目名称含有不能用于文件夹名的字符！", , "注意")
+            Exit Sub
+        End If
 
         ' A missing 参数文件 folder means there is no project list yet, so this branch creates both.
         ' Calc.AppPath must end with a path separator because names are appended to it directly.

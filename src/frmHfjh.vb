@@ -71,15 +71,18 @@ Public Class frmHfjh
             cos = Math.Acos((lxy * lxy + hjjl1 * hjjl1 - hjjl2 * hjjl2) / (2 * lxy * hjjl1)) * 180 / Math.PI
             x = Math.Cos((DEG(jxy) - cos) * Math.PI / 180) * hjjl1 + Cd1x
             y = Math.Sin((DEG(jxy) - cos) * Math.PI / 180) * hjjl1 + Cd1y
+            x = Int((x + 0.0005) * 1000) / 1000
+            y = Int((y + 0.0005) * 1000) / 1000
         End If
         ' Acos yields NaN when the distances and the baseline cannot form a triangle.
         If Double.IsNaN(x) Or Double.IsNaN(y) Then
             MsgBox("输入的数据无法交会！", , "注意")
+            jshs = False
             Exit Sub
         Else
             txtHjjgx.Text = intXS(x)
             txtHjjgy.Text = intXS(y)
-            ' Back copies x and y only after a successful calculation.
+            ' Back copies x and y only when the last calculation succeeded.
             jshs = True
         End If
     End Sub

@@ -15,6 +15,10 @@ Public Class frmJdEdit
             MsgBox("交点号不能为空！", MsgBoxStyle.OkOnly, "提示")
             Exit Sub
         End If
+        If jdh.Contains(",") Then
+            MsgBox("交点号不能含有逗号！", MsgBoxStyle.OkOnly, "提示")
+            Exit Sub
+        End If
         If x = "" Then
             MsgBox("交点X坐标不能为空！", MsgBoxStyle.OkOnly, "提示")
             Exit Sub
@@ -39,10 +43,11 @@ Public Class frmJdEdit
 
         If IsNumeric(x) And IsNumeric(y) And IsNumeric(hqo) And IsNumeric(hqt) And IsNumeric(bj) Then
             ' Only the five measurements must be numeric; the point number may be any non-empty
-            ' text. The line at Calc.lstIndex, the one loaded, is replaced.
+            ' text without a comma. The numbers are written as their values, so a thousands
+            ' separator never splits a field. The line at Calc.lstIndex, the one loaded, is replaced.
             Cursor.Current = Cursors.WaitCursor
             '写入文件
-            Calc.ReplaceTxt(jdh & "," & x & "," & y & "," & hqo & "," & hqt & "," & bj, Calc.AppPath & "参数文件\" & Calc.openFileName & "\平曲线参数.txt", Calc.lstIndex)
+            Calc.ReplaceTxt(jdh & "," & CDbl(x) & "," & CDbl(y) & "," & CDbl(hqo) & "," & CDbl(hqt) & "," & CDbl(bj), Calc.AppPath & "参数文件\" & Calc.openFileName & "\平曲线参数.txt", Calc.lstIndex)
             ' The list opens as a new form and this dialog is disposed, so nothing is returned to
             ' the caller.
             Dim frm As New frmJdPqx()

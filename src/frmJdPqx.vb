@@ -122,8 +122,12 @@ Partial Public Class frmJdPqx
         SplitLine = Split(Fline, vbCrLf)
         Dim strJd() As String
         ' Because of the trailing CrLf, Length - 2 is the last written line. Three or more fields,
-        ' as a start line has, mean no end point has been added. An empty file gives index -1 and
-        ' throws.
+        ' as a start line has, mean no end point has been added. An empty file has no start point
+        ' to end.
+        If Fline = "" Then
+            MsgBox("请先添加起点！", MsgBoxStyle.OkOnly, "注意")
+            Exit Sub
+        End If
         strJd = Split(SplitLine(SplitLine.Length - 2), ",")
         If strJd.Length > 2 Then
             Dim formJdZdAdd As New frmJdZdAdd

@@ -43,7 +43,7 @@ Partial Public Class frmJdQdAdd
             Dim myStw As New IO.StreamWriter(AppPath & "参数文件\" & openFileName & "\平曲线参数.txt", True, System.Text.Encoding.Default)
             myStw.NewLine = vbCrLf
             Try
-                myStw.WriteLine(startLc & "," & startX & "," & startY)
+                myStw.WriteLine(CDbl(startLc) & "," & CDbl(startX) & "," & CDbl(startY))
             Catch ex As Exception
                 Throw
             Finally

@@ -24,7 +24,7 @@ Public Class frmJdQdEdit
         If IsNumeric(Lc) And IsNumeric(X) And IsNumeric(Y) Then
             Cursor.Current = Cursors.WaitCursor
             ' Field order must match what Load splits: chainage, X, Y.
-            Dim txt As String = Lc & "," & X & "," & Y
+            Dim txt As String = CDbl(Lc) & "," & CDbl(X) & "," & CDbl(Y)
             ReplaceTxt(txt, AppPath & "参数文件\" & openFileName & "\平曲线参数.txt", 0)
             Dim MainForm As New frmJdPqx
             MainForm.Show()

@@ -35,7 +35,7 @@ Public Class frmJdZdAdd
             Dim myreader As New System.IO.StreamWriter(myFileName, True, System.Text.Encoding.Default)
             myreader.NewLine = vbCrLf
             Try
-                myreader.WriteLine(X & "," & Y)
+                myreader.WriteLine(CDbl(X) & "," & CDbl(Y))
             Catch
                 Throw
             Finally

@@ -25,7 +25,7 @@ Public Class frmJdZdEdit
             Cursor.Current = Cursors.WaitCursor
             ' Writes the values back as "X,Y", the same form Load splits, at the same lstIndex
             ' line of the curve parameter file.
-            ReplaceTxt(newX1 & "," & newY1, AppPath & "参数文件\" & openFileName & "\平曲线参数.txt", lstIndex)
+            ReplaceTxt(CDbl(newX1) & "," & CDbl(newY1), AppPath & "参数文件\" & openFileName & "\平曲线参数.txt", lstIndex)
             Dim oFrmJdPqx As New frmJdPqx
             oFrmJdPqx.Show()
             Dispose()

@@ -51,9 +51,9 @@ Public Class frmJmEdit
             l2 = CDbl(txtJmEditZdlc.Text.Trim())
 
             Cursor.Current = Cursors.WaitCursor
-            ' Writes the trimmed text as typed, in the same seven-field comma order Load splits
-            ' on, to the same file and line index.
-            Calc.ReplaceTxt(s1 & "," & s2 & "," & s3 & "," & s4 & "," & s5 & "," & s6 & "," & s7, Calc.AppPath & "参数文件\" & Calc.openFileName & "\平曲线参数.txt", Calc.lstIndex)
+            ' Writes the values, in the same seven-field comma order Load splits on, to the same
+            ' file and line index. A thousands separator is not written, so it never splits a field.
+            Calc.ReplaceTxt(l1 & "," & l2 & "," & CDbl(s3) & "," & CDbl(s4) & "," & CDbl(s5) & "," & CDbl(s6) & "," & CDbl(s7), Calc.AppPath & "参数文件\" & Calc.openFileName & "\平曲线参数.txt", Calc.lstIndex)
 
             Dim ff As New frmJmPqx()
             ff.Show()

@@ -237,11 +237,12 @@ Public Class frmMain
                     dl = dl - dlc(i)
                 End If
             Next
-            ' For a negative chainage, breaks are tested a second time against the original
-            ' absolute value, and every one at or past dlz is subtracted again.
+            ' A negative chainage lies on the second pass over a break that steps back, so the
+            ' break whose dlz to dlq holds it is subtracted too. The first loop has already
+            ' taken off every break before it.
             If Lc < 0 Then
                 For i = 0 To ddd
-                    If Math.Abs(Lc) >= dlz(i) Then
+                    If dl >= dlz(i) And dl <= dlq(i) Then
                         dl = dl - dlc(i)
                     End If
                 Next

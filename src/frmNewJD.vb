@@ -22,6 +22,9 @@ Public Class frmNewJD
         If jdh = "" Then
             MsgBox("交点号不能为空！", , "提示")
             Exit Sub
+        ElseIf jdh.Contains(",") Then
+            MsgBox("交点号不能含有逗号！", , "提示")
+            Exit Sub
         ElseIf jdx = "" Then
             MsgBox("交点X坐标不能为空！", , "提示")
             Exit Sub
@@ -39,8 +42,8 @@ Public Class frmNewJD
             Exit Sub
         End If
 
-        ' The point ID is not checked, so any non-empty text is accepted. Numbers are stored
-        ' exactly as typed.
+        ' The point ID may be any non-empty text without a comma. Numbers are stored as their
+        ' values, so a thousands separator never splits a field.
         If (IsNumeric(jdx) And IsNumeric(jdy) And IsNumeric(jdhqo) And IsNumeric(jdhqt) And IsNumeric(bj)) Then
 
             Cursor.Current = Cursors.WaitCursor
@@ -54,7 +57,7 @@ Public Class frmNewJD
                 Try
                     ' Field order: ID, X, Y, first transition length, second transition length,
                     ' radius.
-                    sw.WriteLine(jdh & "," & jdx & "," & jdy & "," & jdhqo & "," & jdhqt & "," & bj & "")
+                    sw.WriteLine(jdh & "," & CDbl(jdx) & "," & CDbl(jdy) & "," & CDbl(jdhqo) & "," & CDbl(jdhqt) & "," & CDbl(bj) & "")
                 Catch
 
                     Throw
@@ -103,7 +106,7 @@ Public Class frmNewJD
                     End If
                 End If
             Else
-                insertTxt(AppPath & "参数文件\" & openFileName & "\平曲线参数.txt", lstIndex, jdh & "," & jdx & "," & jdy & "," & jdhqo & "," & jdhqt & "," & bj & "")
+                insertTxt(AppPath & "参数文件\" & openFileName & "\平曲线参数.txt", lstIndex, jdh & "," & CDbl(jdx) & "," & CDbl(jdy) & "," & CDbl(jdhqo) & "," & CDbl(jdhqt) & "," & CDbl(bj) & "")
                 Dim F2 As New frmJdPqx
                 F2.Show()
                 Me.Dispose()

@@ -193,15 +193,17 @@ Public Class frmPlfy
         If plo Then
             ' The spacing may be negative to walk towards a lower chainage. For example, start
             ' 100, end 160 and spacing 20 show 100, 120, 140 and 160, and the next step to 180 is
-            ' refused.
+            ' refused, and the position stays at 160.
             plfylc = plfylc + bc
             If bc < 0 Then
                 If plfylc < zdlc Then
+                    plfylc = plfylc - bc
                     MsgBox("已到达终点里程！", , "注意")
                     Exit Sub
                 End If
             Else
                 If plfylc > zdlc Then
+                    plfylc = plfylc - bc
                     MsgBox("已到达终点里程！", , "注意")
                     Exit Sub
                 End If
@@ -222,11 +224,13 @@ Public Class frmPlfy
             plfylc = plfylc - bc
             If bc < 0 Then
                 If plfylc > qdlc Then
+                    plfylc = plfylc + bc
                     MsgBox("已到达起点里程！", , "注意")
                     Exit Sub
                 End If
             Else
                 If plfylc < qdlc Then
+                    plfylc = plfylc + bc
                     MsgBox("已到达起点里程！", , "注意")
                     Exit Sub
                 End If
@@ -278,6 +282,8 @@ Public Class frmPlfy
         ' The design elevation is reduced by the pavement thickness. For example, 105.32 − 0.25 =
         ' 105.07.
         strZz = strLc(plfylc) & " 中桩 方位角：" & frmMain.txtFyfwj.Text & " 距离：" & frmMain.txtFyjl.Text & " X：" & frmMain.txtFyX.Text & " Y：" & frmMain.txtFyY.Text & " 切线方位角：" & frmMain.txtFyQxfwj.Text & " 设计高程：" & frmMain.txtFygc.Text - fyhd
+        ' Without an offset there are no side points, so the last ones are not shown again.
+        strZb = "" : strYb = ""
         If pj <> 0 Then
             ' With no skew angle, the left and right points are square to the line at 270 and 90.
             If jj = 0 Then

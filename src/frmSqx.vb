@@ -133,7 +133,11 @@ Public Class frmSqx
         fs.Close()
 
         ' This is the same last-record test as in frmSqxAdd: three or more fields mean the end
-        ' point is still missing.
+        ' point is still missing. An empty file has no start point to end.
+        If readerdata = "" Then
+            MsgBox("请先添加起点！", MsgBoxStyle.OkOnly, "注意")
+            Exit Sub
+        End If
         Dim strLine() As String = Split(readerdata, vbCrLf)
         Dim sqxdistStraDist1() As String
         sqxdistStraDist1 = Split(strLine(strLine.Length - 2), ",")

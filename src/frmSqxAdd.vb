@@ -39,7 +39,7 @@ Public Class frmSqxAdd
                 Dim Writer As New StreamWriter(Calc.AppPath + "参数文件\" + Calc.openFileName + "\竖曲线参数.txt", True, System.Text.Encoding.Default)
                 Writer.NewLine = vbCrLf
                 Try
-                    Writer.WriteLine(strSqxLc + "," + strSqxGc + "," + strSqxr)
+                    Writer.WriteLine(CDbl(strSqxLc) & "," & CDbl(strSqxGc) & "," & CDbl(strSqxr))
                 Catch
                     ' The writer is still closed in Finally, and the exception is passed on.
                     Throw
@@ -87,7 +87,7 @@ Public Class frmSqxAdd
             Else
                 ' A non-negative Calc.lstIndex hands the record to Calc.insertTxt at that index
                 ' instead of appending.
-                Calc.insertTxt(Calc.AppPath + "参数文件\" + Calc.openFileName + "\竖曲线参数.txt", Calc.lstIndex, strSqxLc + "," + strSqxGc + "," + strSqxr)
+                Calc.insertTxt(Calc.AppPath + "参数文件\" + Calc.openFileName + "\竖曲线参数.txt", Calc.lstIndex, CDbl(strSqxLc) & "," & CDbl(strSqxGc) & "," & CDbl(strSqxr))
                 Dim frm As New frmSqx
                 frm.Show()
                 Dispose()

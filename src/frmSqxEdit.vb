@@ -26,7 +26,7 @@ Public Class frmSqxEdit
                         Cursor.Current = Cursors.WaitCursor
                         ' Fields are joined in the same order Load splits them, and only the line
                         ' at lstIndex is replaced.
-                        ReplaceTxt(SqxLcEdit & "," & SqxGcEdit & "," & SqxBjEdit, AppPath & "参数文件\" & openFileName & "\" & "竖曲线参数.txt", lstIndex)
+                        ReplaceTxt(CDbl(SqxLcEdit) & "," & CDbl(SqxGcEdit) & "," & CDbl(SqxBjEdit), AppPath & "参数文件\" & openFileName & "\" & "竖曲线参数.txt", lstIndex)
                         Dim frm As New frmSqx
                         frm.Show()
                         Me.Dispose()

@@ -24,7 +24,7 @@ Public Class frmSqxQdAdd
                     Dim sw As StreamWriter = New StreamWriter(AppPath & "参数文件\" & openFileName & "\竖曲线参数.txt", True, System.Text.Encoding.Default)
                     sw.NewLine = vbCrLf
                     Try
-                        sw.WriteLine(SqxQdLc & "," & SqxQdGc)
+                        sw.WriteLine(CDbl(SqxQdLc) & "," & CDbl(SqxQdGc))
                     Catch
                         ' A write failure still reaches the caller after Finally has closed the
                         ' file, and no success message is shown.

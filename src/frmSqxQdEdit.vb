@@ -15,7 +15,7 @@ Public Class frmSqxQdEdit
         End If
         If IsNumeric(zdlc) And (IsNumeric(zdgc)) Then
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
-            ReplaceTxt(zdlc & "," & zdgc, AppPath & "参数文件\" & openFileName & "\竖曲线参数.txt", 0)
+            ReplaceTxt(CDbl(zdlc) & "," & CDbl(zdgc), AppPath & "参数文件\" & openFileName & "\竖曲线参数.txt", 0)
             Dim frmsqx As New frmSqx
             frmsqx.Show()
             Me.Dispose()

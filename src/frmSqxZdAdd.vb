@@ -20,7 +20,7 @@ Public Class frmSqxZdAdd
             Dim sw As New System.IO.StreamWriter(AppPath & "参数文件\" & openFileName & "\竖曲线参数.txt", True, System.Text.Encoding.Default)
             sw.NewLine = vbCrLf
             Try
-                sw.WriteLine(zdlc & "," & zdgc)
+                sw.WriteLine(CDbl(zdlc) & "," & CDbl(zdgc))
             Catch
                 Throw
             Finally

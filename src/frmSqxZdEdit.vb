@@ -13,12 +13,12 @@ Public Class frmSqxZdEdit
             If zdh = "" Then
                 MsgBox("终点高程不能为空！", , "提示")
             Else
-                ' Only the trimmed text is checked, and it is written exactly as typed.
+                ' Only the trimmed text is checked, and its value is written.
                 If IsNumeric(zdl) And IsNumeric(zdh) Then
                     Cursor.Current = Cursors.WaitCursor
                     ' Stored as "chainage,elevation"; the load handler splits on the comma and
                     ' reads field 0 then field 1, so keep this order.
-                    ReplaceTxt(zdl & "," & zdh, AppPath & "参数文件\" & openFileName & "\" & "竖曲线参数.txt", lstIndex)
+                    ReplaceTxt(CDbl(zdl) & "," & CDbl(zdh), AppPath & "参数文件\" & openFileName & "\" & "竖曲线参数.txt", lstIndex)
                     Dim frmSqxx As New frmSqx
                     frmSqxx.Show()
                     Me.Dispose()

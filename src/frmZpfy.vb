@@ -22,7 +22,7 @@ WorkCalc:
         DF = DX - S
         DL = DY - D1
         DX = Sqrt(DF * DF + DL * DL)
-        If DL = 0 Then
+        If DL = 0 And DF = 0 Then
             LC2 = Floor((LC3 + 0.0005) * 1000) / 1000
             DX = Floor((DX + 0.0005) * 1000) / 1000
         Else

@@ -24,12 +24,13 @@ Public Class 积木法Tests
         Dim ed = 辅助.窗体(Of frmJmEdit)()
         Assert.Equal("100", ed.txtJmEditX.Text)
         ed.txtJmEditFwj.Text = "90"
+        ed.txtJmEditX.Text = "1,100"
         ed.butJmEditOK.PerformClick()
         Assert.Equal("积木法" & vbCrLf & "未设置" & vbCrLf & "未设置" & vbCrLf & "未设置" & vbCrLf, File.ReadAllText(Calc.AppPath & "参数文件/一号路/其他参数.txt"))
-        Assert.Equal("0,100,0,0,0,0,0" & vbCrLf & "100,200,100,0,90,0,0" & vbCrLf, File.ReadAllText(Calc.AppPath & "参数文件/一号路/平曲线参数.txt"))
+        Assert.Equal("0,100,0,0,0,0,0" & vbCrLf & "100,200,1100,0,90,0,0" & vbCrLf, File.ReadAllText(Calc.AppPath & "参数文件/一号路/平曲线参数.txt"))
         辅助.窗体(Of frmJmPqx).MenuItem2.PerformClick()
         Calc.pdqx(150, 0, 0)
-        Assert.Equal(100.0, Calc.x)
+        Assert.Equal(1100.0, Calc.x)
         Assert.Equal(50.0, Calc.y)
     End Sub
 End Class

@@ -87,6 +87,13 @@ Public Class 计算Tests
         主.txtFyLc.Text = "1220"
         主.butFyCalc.PerformClick()
         Assert.Equal({"桩号不存在，请检查断链数据！"}, 辅助.消息.ToArray())
+        ' 长链 K1+250→K1+230 之前还有短链 50：第二次经过的 K1+240（记作 -1240）是连续里程 1210。
+        辅助.打开项目("三号路", {"断链参数", "1100,1150", "1250,1230"},
+                      {"平曲线参数", "1000,0,0", "JD1,500,0,50,50,300", "700,346.410161514"},
+                      {"其他参数", "交点法", "线性", "未设置", "未设置"})
+        主.txtFyLc.Text = "-1240"
+        主.butFyCalc.PerformClick()
+        Assert.Equal({"210.000", "0.000"}, {主.txtFyX.Text, 主.txtFyY.Text})
     End Sub
 
     <Fact>
@@ -179,22 +186,26 @@ Public Class 计算Tests
     End Sub
 
     <Fact>
-    Public Sub 批量放样_前进两步后退一步_超出范围提示()
+    Public Sub 批量放样_前进到终点后退一步_超出范围提示()
         主.txtCzX.Text = "0"
         主.txtCzY.Text = "100"
         主.MenuItem9.PerformClick()
         Dim p = 辅助.窗体(Of frmPlfy)()
-        p.txtPlqd.Text = "1100" : p.txtPlzd.Text = "1200" : p.txtPlBc.Text = "20"
+        p.txtPlqd.Text = "1100" : p.txtPlzd.Text = "1140" : p.txtPlBc.Text = "20" : p.txtPlpj.Text = "5"
         p.butFyNext.PerformClick()
-        p.butFyNext.PerformClick()
-        p.butFyNext.PerformClick()
+        Assert.Contains(" 左5米 ", p.txtFyjg.Text)
+        p.txtPlpj.Text = ""
+        For 次 = 1 To 5
+            p.butFyNext.PerformClick()
+        Next
         Assert.StartsWith("K1+140.000 中桩 ", p.txtFyjg.Text)
+        Assert.DoesNotContain("左5米", p.txtFyjg.Text)
         p.butPlFrort.PerformClick()
         Assert.StartsWith("K1+120.000 中桩 方位角：", p.txtFyjg.Text)
         Assert.Contains(" X：120.000 Y：0.000 切线方位角：0度00分00秒 设计高程：11.2", p.txtFyjg.Text)
         p.txtPlqd.Text = "900"
         p.butFyNext.PerformClick()
-        Assert.Equal({"计算起点里程超出计算范围！"}, 辅助.消息.ToArray())
+        Assert.Equal({"已到达终点里程！", "已到达终点里程！", "计算起点里程超出计算范围！"}, 辅助.消息.ToArray())
     End Sub
 
     <Fact>
@@ -214,6 +225,7 @@ Public Class 计算Tests
 
     <Fact>
     Public Sub 后方交会_测站坐标_返回交给测站()
+        主.txtCzX.Text = ""
         主.MenuItem6.PerformClick()
         Dim h = 辅助.窗体(Of frmHfjh)()
         h.CheHfjh.Checked = True
@@ -221,8 +233,21 @@ Public Class 计算Tests
         h.txtHjjlo.Text = "60" : h.txtHjjlt.Text = "80"
         h.butHjjs.PerformClick()
         Assert.Equal({"36.000", "48.000"}, {h.txtHjjgx.Text, h.txtHjjgy.Text})
+        ' 之后一次无法交会，返回时不把它的结果交给测站。
+        h.txtHjjlo.Text = "10" : h.txtHjjlt.Text = "10"
+        h.butHjjs.PerformClick()
         h.butHjBack.PerformClick()
-        Assert.Equal({"36", "48"}, {主.txtCzX.Text, 主.txtCzY.Text})
+        Assert.Equal("", 主.txtCzX.Text)
+        ' 逆时针：X = 60 × 0.725，Y = −60 × sin(acos 0.725)，同样修约到三位小数。
+        主.MenuItem6.PerformClick()
+        h = 辅助.窗体(Of frmHfjh)()
+        h.CheHfjh.Checked = True
+        h.txtCdox.Text = "0" : h.txtCdoy.Text = "0" : h.txtCdtx.Text = "100" : h.txtCdty.Text = "0"
+        h.txtHjjlo.Text = "60" : h.txtHjjlt.Text = "70"
+        h.rbutNsz.Checked = True
+        h.butHjjs.PerformClick()
+        h.butHjBack.PerformClick()
+        Assert.Equal({"43.5", "-41.325"}, {主.txtCzX.Text, 主.txtCzY.Text})
     End Sub
 
     <Fact>
@@ -246,5 +271,13 @@ Public Class 计算Tests
         f.txtZpx.Text = "101" : f.txtZpy.Text = "6" : f.txtZpz.Text = "18"
         f.butZpfyCalc.PerformClick()
         Assert.Equal({"外移2米", "里程增大0.323米"}, {f.txtZpjgcz.Text, f.txtZpjgdz.Text})
+        ' 线路向南：测点与后方 50 米的参考点 Y 相同，仍按方向投影，在线上 K1+080。
+        辅助.打开项目("八号路", {"平曲线参数", "1000,1200,0,0,180,0,0"}, {"竖曲线参数", "1000,10", "1500,15,10000", "2000,10"},
+                      {"其他参数", "积木法", "线性", "未设置", "未设置"})
+        zp.butZpNext.PerformClick()
+        f = 辅助.窗体(Of frmZpfy)()
+        f.txtZpx.Text = "-80" : f.txtZpy.Text = "0" : f.txtZpz.Text = "18"
+        f.butZpfyCalc.PerformClick()
+        Assert.Equal({"外移8米", "里程增大20米"}, {f.txtZpjgcz.Text, f.txtZpjgdz.Text})
     End Sub
 End Class

@@ -10,10 +10,13 @@ Public Class 项目Tests
     Public Sub 新建的项目在打开项目中列出()
         辅助.新建项目("一号路")
         辅助.新建项目("二号路")
+        辅助.新建项目("三/号路")
+        辅助.新建项目("..\四号路")
         Dim p As New frmProject
         p.Show()
         Assert.Equal({"一号路", "二号路"}, p.lstProject.Items.Cast(Of String).ToArray())
-        Assert.Equal({"新建项目成功！", "新建项目成功！"}, 辅助.消息.ToArray())
+        Assert.Equal({"新建项目成功！", "新建项目成功！", "项目名称含有不能用于文件夹名的字符！", "项目名称含有不能用于文件夹名的字符！"}, 辅助.消息.ToArray())
+        Assert.False(Directory.Exists(Calc.AppPath & "四号路"))
     End Sub
 
     <Fact>
@@ -58,6 +61,8 @@ Public Class 项目Tests
         s.Show()
         s.rbutJd.Checked = True
         s.butPqxLxOK.PerformClick()
+        辅助.窗体(Of frmJdPqx).MenuItem7.PerformClick()
+        Assert.Equal("请先添加起点！", 辅助.消息.Last())
         辅助.窗体(Of frmJdPqx).MenuItem6.PerformClick()
         Dim q = 辅助.窗体(Of frmJdQdAdd)
         q.txtJdQdLc.Text = "1000" : q.txtJdQdX.Text = "0" : q.txtJdQdY.Text = "0"
@@ -94,11 +99,32 @@ Public Class 项目Tests
     End Sub
 
     <Fact>
+    Public Sub 交点法修改交点_交点号不含逗号_数值按值写入()
+        辅助.新建项目("一号路")
+        Calc.openFileName = "一号路"
+        File.WriteAllText(Calc.AppPath & "参数文件/一号路/平曲线参数.txt", "1000,0,0" & vbCrLf & "JD1,500,0,50,50,300" & vbCrLf & "700,346.41" & vbCrLf)
+        Dim l As New frmJdPqx
+        l.Show()
+        l.lstJdpqx.SelectedIndex = 1
+        l.MenuItem2.PerformClick()
+        Dim ed = 辅助.窗体(Of frmJdEdit)()
+        ed.txtJdEditJdh.Text = "JD,1"
+        ed.butJdEditOK.PerformClick()
+        Assert.Equal("交点号不能含有逗号！", 辅助.消息.Last())
+        ed.txtJdEditJdh.Text = "JD1"
+        ed.txtJdEditX.Text = "1,500"
+        ed.butJdEditOK.PerformClick()
+        Assert.Equal("1000,0,0" & vbCrLf & "JD1,1500,0,50,50,300" & vbCrLf & "700,346.41" & vbCrLf, File.ReadAllText(Calc.AppPath & "参数文件/一号路/平曲线参数.txt"))
+    End Sub
+
+    <Fact>
     Public Sub 竖曲线起点变坡点终点按顺序写入()
         辅助.新建项目("一号路")
         Calc.openFileName = "一号路"
         Dim l As New frmSqx
         l.Show()
+        l.MenuItem7.PerformClick()
+        Assert.Equal("请先添加起点！", 辅助.消息.Last())
         l.MenuItem6.PerformClick()
         Dim q = 辅助.窗体(Of frmSqxQdAdd)()
         q.txtQdlc.Text = "1000" : q.txtQdgc.Text = "10"
