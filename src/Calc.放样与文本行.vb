@@ -454,7 +454,7 @@ Partial Module Calc
         ' delete.
         fsi = New FileStream(strSourceFile, FileMode.Open)
         sri = New StreamReader(fsi, System.Text.Encoding.Default)
-        Dim strText As String = sri.ReadToEnd.ToString
+        Dim strText As String = sri.ReadToEnd
         sri.Close()
         fsi.Close()
 
@@ -504,7 +504,7 @@ Partial Module Calc
             If System.IO.File.Exists(strSourceFile) Then
                 fsi = New FileStream(strSourceFile, FileMode.Open)
                 sri = New StreamReader(fsi, System.Text.Encoding.Default)
-                data = Split(sri.ReadToEnd.ToString, vbCrLf)
+                data = Split(sri.ReadToEnd, vbCrLf)
                 sri.Close()
                 fsi.Close()
 
@@ -553,7 +553,7 @@ Partial Module Calc
 
         fsi = New FileStream(strSourceFile, FileMode.Open)
         sri = New StreamReader(fsi, System.Text.Encoding.Default)
-        strText = sri.ReadToEnd.ToString
+        strText = sri.ReadToEnd
 
         sri.Close()
         fsi.Close()
@@ -583,7 +583,7 @@ Partial Module Calc
         fsi = New FileStream(strSourceFile, FileMode.Open)
         sri = New StreamReader(fsi, System.Text.Encoding.Default)
 
-        strText = sri.ReadToEnd.ToString
+        strText = sri.ReadToEnd
 
         sri.Close()
         fsi.Close()

@@ -21,7 +21,7 @@ Partial Module Calc
                 j = 0
                 ' Lines are split on CRLF only, so a file with bare LF endings comes back as one
                 ' line.
-                temp = Split(aStreamReader.ReadToEnd().ToString(), vbCrLf)
+                temp = Split(aStreamReader.ReadToEnd(), vbCrLf)
                 aStreamReader.Close()
                 aFileStream.Close()
                 If UBound(temp) < 0 Then
@@ -48,7 +48,7 @@ Partial Module Calc
                 Dim aStreamReader As New System.IO.StreamReader(aFileStream, System.Text.Encoding.Default)
                 Dim temp() As String
                 j = 0
-                temp = Split(aStreamReader.ReadToEnd().ToString(), vbCrLf)
+                temp = Split(aStreamReader.ReadToEnd(), vbCrLf)
                 aStreamReader.Close()
                 aFileStream.Close()
                 If UBound(temp) < 0 Then
@@ -74,7 +74,7 @@ Partial Module Calc
                 Dim aStreamReader As New System.IO.StreamReader(aFileStream, System.Text.Encoding.Default)
                 Dim temp() As String
                 j = 0
-                temp = Split(aStreamReader.ReadToEnd().ToString(), vbCrLf)
+                temp = Split(aStreamReader.ReadToEnd(), vbCrLf)
                 aStreamReader.Close()
 
                 aFileStream.Close()
@@ -101,7 +101,7 @@ Partial Module Calc
                 Dim aStreamReader As New System.IO.StreamReader(aFileStream, System.Text.Encoding.Default)
                 Dim temp() As String
                 j = 0
-                temp = Split(aStreamReader.ReadToEnd().ToString(), vbCrLf)
+                temp = Split(aStreamReader.ReadToEnd(), vbCrLf)
                 aStreamReader.Close()
                 aFileStream.Close()
                 If UBound(temp) < 0 Then
@@ -125,7 +125,7 @@ Partial Module Calc
                 Dim aStreamReader As New System.IO.StreamReader(aFileStream, System.Text.Encoding.Default)
                 Dim temp() As String
                 j = 0
-                temp = Split(aStreamReader.ReadToEnd().ToString(), vbCrLf)
+                temp = Split(aStreamReader.ReadToEnd(), vbCrLf)
                 aStreamReader.Close()
                 aFileStream.Close()
                 If UBound(temp) < 0 Then
@@ -149,7 +149,7 @@ Partial Module Calc
                 Dim aStreamReader As New System.IO.StreamReader(aFileStream, System.Text.Encoding.Default)
                 Dim temp() As String
                 j = 0
-                temp = Split(aStreamReader.ReadToEnd().ToString(), vbCrLf)
+                temp = Split(aStreamReader.ReadToEnd(), vbCrLf)
                 aStreamReader.Close()
                 aFileStream.Close()
                 If UBound(temp) < 0 Then
@@ -174,7 +174,7 @@ Partial Module Calc
                 Dim aStreamReader As New System.IO.StreamReader(aFileStream, System.Text.Encoding.Default)
                 Dim temp() As String
                 j = 0
-                temp = Split(aStreamReader.ReadToEnd().ToString(), vbCrLf)
+                temp = Split(aStreamReader.ReadToEnd(), vbCrLf)
                 aStreamReader.Close()
                 aFileStream.Close()
                 If UBound(temp) < 0 Then
@@ -199,7 +199,7 @@ Partial Module Calc
                 Dim aStreamReader As New System.IO.StreamReader(aFileStream, System.Text.Encoding.Default)
                 Dim temp() As String
                 j = 0
-                temp = Split(aStreamReader.ReadToEnd().ToString(), vbCrLf)
+                temp = Split(aStreamReader.ReadToEnd(), vbCrLf)
                 aStreamReader.Close()
                 aFileStream.Close()
                 If UBound(temp) < 0 Then
@@ -224,7 +224,7 @@ Partial Module Calc
                 Dim aStreamReader As New System.IO.StreamReader(aFileStream, System.Text.Encoding.Default)
                 Dim temp() As String
                 j = 0
-                temp = Split(aStreamReader.ReadToEnd().ToString(), vbCrLf)
+                temp = Split(aStreamReader.ReadToEnd(), vbCrLf)
                 aStreamReader.Close()
                 aFileStream.Close()
                 If UBound(temp) < 0 Then
@@ -249,7 +249,7 @@ Partial Module Calc
                 Dim aStreamReader As New System.IO.StreamReader(aFileStream, System.Text.Encoding.Default)
                 Dim temp() As String
                 Dim n As Integer
-                temp = Split(aStreamReader.ReadToEnd().ToString(), vbCrLf)
+                temp = Split(aStreamReader.ReadToEnd(), vbCrLf)
                 aStreamReader.Close()
                 aFileStream.Close()
 
@@ -286,7 +286,7 @@ Partial Module Calc
                 Dim aStreamReader As New System.IO.StreamReader(aFileStream, System.Text.Encoding.Default)
                 Dim temp() As String
                 Dim n As Integer
-                temp = Split(aStreamReader.ReadToEnd().ToString(), vbCrLf)
+                temp = Split(aStreamReader.ReadToEnd(), vbCrLf)
                 aStreamReader.Close()
                 aFileStream.Close()
                 n = UBound(temp)
@@ -338,7 +338,7 @@ Partial Module Calc
                 Dim aFileStream As New System.IO.FileStream(AppPath + "参数文件\" + openFileName + "\其他参数.txt", System.IO.FileMode.Open)
                 Dim aStreamReader As New System.IO.StreamReader(aFileStream, System.Text.Encoding.Default)
                 Dim temp() As String
-                temp = Split(aStreamReader.ReadToEnd().ToString(), vbCrLf)
+                temp = Split(aStreamReader.ReadToEnd(), vbCrLf)
                 aStreamReader.Close()
                 aFileStream.Close()
                 ' UBound > 0 needs at least two lines, that is, one line break.
@@ -356,7 +356,7 @@ Partial Module Calc
                 Dim aStreamReader As New System.IO.StreamReader(aFileStream, System.Text.Encoding.Default)
                 Dim temp() As String
                 Dim lastLine As Integer
-                temp = Split(aStreamReader.ReadToEnd().ToString(), vbCrLf)
+                temp = Split(aStreamReader.ReadToEnd(), vbCrLf)
                 aStreamReader.Close()
                 aFileStream.Close()
                 lastLine = UBound(temp)
@@ -627,7 +627,7 @@ Partial Module Calc
                 Dim aStreamReader As New System.IO.StreamReader(aFileStream, System.Text.Encoding.Default)
                 Dim temp() As String
                 Dim n As Integer
-                temp = Split(aStreamReader.ReadToEnd().ToString(), vbCrLf)
+                temp = Split(aStreamReader.ReadToEnd(), vbCrLf)
                 aStreamReader.Close()
                 aFileStream.Close()
 
@@ -687,7 +687,7 @@ Partial Module Calc
                 Dim aFileStream As New System.IO.FileStream(AppPath + "参数文件\" + openFileName + "\其他参数.txt", System.IO.FileMode.Open)
                 Dim aStreamReader As New System.IO.StreamReader(aFileStream, System.Text.Encoding.Default)
                 Dim temp() As String
-                temp = Split(aStreamReader.ReadToEnd().ToString(), vbCrLf)
+                temp = Split(aStreamReader.ReadToEnd(), vbCrLf)
                 aStreamReader.Close()
                 aFileStream.Close()
                 If UBound(temp) > 0 Then
@@ -711,7 +711,7 @@ Partial Module Calc
                 Dim temp() As String
 
                 Dim n As Integer
-                temp = Split(aStreamReader.ReadToEnd().ToString(), vbCrLf)
+                temp = Split(aStreamReader.ReadToEnd(), vbCrLf)
                 aStreamReader.Close()
                 aFileStream.Close()
                 n = UBound(temp)
@@ -782,7 +782,7 @@ Partial Module Calc
                 Dim aStreamReader As New System.IO.StreamReader(aFileStream, System.Text.Encoding.Default)
                 Dim temp() As String
                 Dim n As Integer
-                temp = Split(aStreamReader.ReadToEnd().ToString(), vbCrLf)
+                temp = Split(aStreamReader.ReadToEnd(), vbCrLf)
                 aStreamReader.Close()
 
                 aFileStream.Close()
@@ -849,7 +849,7 @@ Partial Module Calc
                 Dim aFileStream As New System.IO.FileStream(AppPath + "参数文件\" + openFileName + "\其他参数.txt", System.IO.FileMode.Open)
                 Dim aStreamReader As New System.IO.StreamReader(aFileStream, System.Text.Encoding.Default)
                 Dim temp() As String
-                temp = Split(aStreamReader.ReadToEnd().ToString(), vbCrLf)
+                temp = Split(aStreamReader.ReadToEnd(), vbCrLf)
                 aStreamReader.Close()
                 aFileStream.Close()
                 If UBound(temp) > 0 Then
@@ -870,7 +870,7 @@ Partial Module Calc
                 Dim aStreamReader As New System.IO.StreamReader(aFileStream, System.Text.Encoding.Default)
                 Dim temp() As String
                 Dim n As Integer
-                temp = Split(aStreamReader.ReadToEnd().ToString(), vbCrLf)
+                temp = Split(aStreamReader.ReadToEnd(), vbCrLf)
                 aStreamReader.Close()
                 aFileStream.Close()
                 n = UBound(temp)
@@ -989,7 +989,7 @@ Partial Module Calc
                 Dim aStreamReader As New System.IO.StreamReader(aFileStream, System.Text.Encoding.Default)
                 Dim temp() As String
                 Dim n As Integer
-                temp = Split(aStreamReader.ReadToEnd().ToString(), vbCrLf)
+                temp = Split(aStreamReader.ReadToEnd(), vbCrLf)
                 aStreamReader.Close()
                 aFileStream.Close()
                 n = UBound(temp)
@@ -1100,7 +1100,7 @@ Partial Module Calc
                 Dim aStreamReader As New System.IO.StreamReader(aFileStream, System.Text.Encoding.Default)
                 Dim temp() As String
                 Dim n As Integer
-                temp = Split(aStreamReader.ReadToEnd().ToString(), vbCrLf)
+                temp = Split(aStreamReader.ReadToEnd(), vbCrLf)
                 aStreamReader.Close()
                 aFileStream.Close()
                 n = UBound(temp)
@@ -1351,7 +1351,7 @@ Partial Module Calc
                 Dim aStreamReader As New System.IO.StreamReader(aFileStream, System.Text.Encoding.Default)
                 Dim temp() As String
                 Dim n As Integer
-                temp = Split(aStreamReader.ReadToEnd().ToString(), vbCrLf)
+                temp = Split(aStreamReader.ReadToEnd(), vbCrLf)
                 aStreamReader.Close()
                 aFileStream.Close()
                 n = UBound(temp)

@@ -24,7 +24,7 @@ Public Class frmEdit
                 Dim setin As New System.IO.FileStream(AppPath + "参数文件\项目名称.txt", IO.FileMode.Open)
                 ' Encoding.Default reads the file in the device's ANSI code page.
                 Dim creader As New System.IO.StreamReader(setin, System.Text.Encoding.Default)
-                Dim projectName() As String = Split(creader.ReadToEnd.ToString, vbNewLine)
+                Dim projectName() As String = Split(creader.ReadToEnd, vbNewLine)
                 creader.Close()
                 setin.Close()
                 Dim i, x As Integer

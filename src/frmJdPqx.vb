@@ -23,7 +23,7 @@ Partial Public Class frmJdPqx
         Dim Fline As String
         Dim SplitNum As Int32
         Dim SplitLine() As String
-        Fline = mySr.ReadToEnd.ToString
+        Fline = mySr.ReadToEnd
         mySr.Close()
         fs.Close()
         SplitLine = Split(Fline, vbCrLf)
@@ -95,7 +95,7 @@ Partial Public Class frmJdPqx
         Dim fs As New IO.FileStream(AppPath & "参数文件\" & openFileName & "\平曲线参数.txt", IO.FileMode.Open)
         Dim Fline As String
         Dim mySr As New IO.StreamReader(fs, System.Text.Encoding.Default)
-        Fline = mySr.ReadToEnd.ToString
+        Fline = mySr.ReadToEnd
         mySr.Close()
         fs.Close()
         ' With no lines there is no start point yet, so that is entered first.
@@ -115,7 +115,7 @@ Partial Public Class frmJdPqx
         Dim fs As New IO.FileStream(AppPath & "参数文件\" & openFileName & "\平曲线参数.txt", IO.FileMode.Open)
         Dim mySr As New IO.StreamReader(fs, System.Text.Encoding.Default)
         Dim Fline As String
-        Fline = mySr.ReadToEnd.ToString
+        Fline = mySr.ReadToEnd
         mySr.Close()
         fs.Close()
         Dim SplitLine() As String

@@ -19,7 +19,7 @@ Partial Public Class frmJmPqx
         Dim Fline As String
         Dim SplitNum As Int32
         Dim SplitLine() As String
-        Fline = mySr.ReadToEnd.ToString
+        Fline = mySr.ReadToEnd
         mySr.Close()
         fs.Close()
         SplitLine = Split(Fline, vbCrLf)

@@ -77,7 +77,7 @@ Public Class frmNewJD
                     ' Read with the same Encoding.Default used for writing, so the Chinese text
                     ' round-trips.
                     Dim sr As New System.IO.StreamReader(fs, System.Text.Encoding.Default)
-                    Dim strFile As String = sr.ReadToEnd.ToString
+                    Dim strFile As String = sr.ReadToEnd
                     sr.Close()
                     fs.Close()
                     Dim strlst() As String

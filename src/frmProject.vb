@@ -54,7 +54,7 @@ Public Class frmProject
             ' Encoding.Default is the system ANSI code page.
             objFileread = New System.IO.StreamReader(objFso, System.Text.Encoding.Default)
             Dim allText() As String
-            allText = Split(objFileread.ReadToEnd.ToString, vbCrLf)
+            allText = Split(objFileread.ReadToEnd, vbCrLf)
 
             objFileread.Close()
             objFso.Close()

@@ -9,7 +9,7 @@ Public Class frmSqx
     Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
         Dim fs As New FileStream(Calc.AppPath + "参数文件\" + Calc.openFileName + "\竖曲线参数.txt", FileMode.Open)
         Dim sr As New StreamReader(fs, System.Text.Encoding.Default)
-        Dim readerdata0 As String = sr.ReadToEnd().ToString()
+        Dim readerdata0 As String = sr.ReadToEnd()
         sr.Close()
         fs.Close()
         Calc.lstIndex = -1
@@ -31,7 +31,7 @@ Public Class frmSqx
         Dim fs As New FileStream(Calc.AppPath + "参数文件\" + Calc.openFileName + "\竖曲线参数.txt", FileMode.Open)
         lstSqx.Items.Clear()
         Dim sr As New StreamReader(fs, System.Text.Encoding.Default)
-        Dim readerdata As String = sr.ReadToEnd().ToString()
+        Dim readerdata As String = sr.ReadToEnd()
         sr.Close()
         fs.Close()
         ' The loop stops at UBound - 1 to skip the empty element after the trailing CRLF. List
@@ -128,7 +128,7 @@ Public Class frmSqx
         '终点
         Dim fs As New FileStream(Calc.AppPath + "参数文件\" + Calc.openFileName + "\竖曲线参数.txt", FileMode.Open)
         Dim sr As New StreamReader(fs, System.Text.Encoding.Default)
-        Dim readerdata As String = sr.ReadToEnd().ToString()
+        Dim readerdata As String = sr.ReadToEnd()
         sr.Close()
         fs.Close()
 

@@ -56,7 +56,7 @@ Public Class frmSqxAdd
                 Else
                     Dim fs As New FileStream(Calc.AppPath + "参数文件\" + Calc.openFileName + "\竖曲线参数.txt", FileMode.Open)
                     Dim sr As New StreamReader(fs, System.Text.Encoding.Default)
-                    Dim readerdata As String = sr.ReadToEnd().ToString()
+                    Dim readerdata As String = sr.ReadToEnd()
                     sr.Close()
                     fs.Close()
 
