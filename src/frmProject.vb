@@ -39,7 +39,7 @@ Public Class frmProject
         Me.Dispose()
     End Sub
 
-    Private Sub frmProuect_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmProject_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ''读出已保存的项目名称文件里的内容显示到Listbox控件里
         Dim i As Integer
         Try

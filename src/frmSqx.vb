@@ -3,10 +3,9 @@ Imports System.IO
 Public Class frmSqx
 
     ''' <summary>
-    ''' This handler serves MenuItem6 ("起点或变坡点"). FileMode.Open throws if the parameter file does
-    ''' not exist.
+    ''' FileMode.Open throws if the parameter file does not exist.
     ''' </summary>
-    Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
+    Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
         Dim fs As New FileStream(Calc.AppPath + "参数文件\" + Calc.openFileName + "\竖曲线参数.txt", FileMode.Open)
         Dim sr As New StreamReader(fs, System.Text.Encoding.Default)
         Dim readerdata0 As String = sr.ReadToEnd()
@@ -139,9 +138,9 @@ Public Class frmSqx
             Exit Sub
         End If
         Dim strLine() As String = Split(readerdata, vbCrLf)
-        Dim sqxdistStraDist1() As String
-        sqxdistStraDist1 = Split(strLine(strLine.Length - 2), ",")
-        If sqxdistStraDist1.Length > 2 Then
+        Dim strBpd() As String
+        strBpd = Split(strLine(strLine.Length - 2), ",")
+        If strBpd.Length > 2 Then
             Dim frm As New frmSqxZdAdd
             frm.Show()
             Dispose()

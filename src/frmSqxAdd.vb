@@ -64,11 +64,11 @@ Public Class frmSqxAdd
                     ' Length - 2 is the record just written. E.g. "a,b,c" CRLF "d,e,f" CRLF splits
                     ' into three elements, and index 1 is "d,e,f".
                     Dim strLine() As String = Split(readerdata, vbCrLf)
-                    Dim sqxdistStraDist1() As String
-                    sqxdistStraDist1 = Split(strLine(strLine.Length - 2), ",")
+                    Dim strBpd() As String
+                    strBpd = Split(strLine(strLine.Length - 2), ",")
                     ' A last record with three fields is an ordinary point, so no end point has
                     ' been added yet.
-                    If sqxdistStraDist1.Length > 2 Then
+                    If strBpd.Length > 2 Then
                         If MsgBox("还未添加终点，是否现在添加？", MsgBoxStyle.YesNo, "提示") = vbYes Then
                             Dim frm As New frmSqxZdAdd
                             frm.Show()

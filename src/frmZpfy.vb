@@ -9,7 +9,6 @@ Public Class frmZpfy
             MsgBox("请输入完整数据！", , "注意")
             Exit Sub
         End If
-WorkCalc:
         Dim D1, DL, LC2, ZPJGCZ, S, DX, DY, LC3, DF, ZHR, GC3, FWJ3, Ccz, Cdz As Double
         DX = CType(txtZpx.Text.Trim, Double)
         DY = CType(txtZpy.Text.Trim, Double)
