@@ -47,7 +47,7 @@ Public Class frmHfjh
             Exit Sub
         End If
 
-        Dim lxy, jxy, cos, d1, d2, dx, dy As Double
+        Dim lxy, jxy, jj, dx, dy As Double
         ' Clockwise adds the angle to DEG(jxy) and counterclockwise subtracts it. X takes the
         ' cosine and Y the sine.
         If rbutSsz.Checked = True Then
@@ -57,9 +57,9 @@ Public Class frmHfjh
             lxy = clacJL(dx, dy)
             ' Law of cosines gives the angle at point one, in degrees. For example, a baseline of
             ' 5 with distances 3 and 4 gives (25+9-16)/30 = 0.6, which is 53.13°.
-            cos = Math.Acos((lxy * lxy + hjjl1 * hjjl1 - hjjl2 * hjjl2) / (2 * lxy * hjjl1)) * 180 / Math.PI
-            x = Math.Cos((DEG(jxy) + cos) * Math.PI / 180) * hjjl1 + Cd1x
-            y = Math.Sin((DEG(jxy) + cos) * Math.PI / 180) * hjjl1 + Cd1y
+            jj = Math.Acos((lxy * lxy + hjjl1 * hjjl1 - hjjl2 * hjjl2) / (2 * lxy * hjjl1)) * 180 / Math.PI
+            x = Math.Cos((DEG(jxy) + jj) * Math.PI / 180) * hjjl1 + Cd1x
+            y = Math.Sin((DEG(jxy) + jj) * Math.PI / 180) * hjjl1 + Cd1y
             ' Rounds half up to three decimals, so 12.3456 becomes 12.346.
             x = Int((x + 0.0005) * 1000) / 1000
             y = Int((y + 0.0005) * 1000) / 1000
@@ -68,9 +68,9 @@ Public Class frmHfjh
             dy = Cd2y - Cd1y
             jxy = clacJD(dx, dy)
             lxy = clacJL(dx, dy)
-            cos = Math.Acos((lxy * lxy + hjjl1 * hjjl1 - hjjl2 * hjjl2) / (2 * lxy * hjjl1)) * 180 / Math.PI
-            x = Math.Cos((DEG(jxy) - cos) * Math.PI / 180) * hjjl1 + Cd1x
-            y = Math.Sin((DEG(jxy) - cos) * Math.PI / 180) * hjjl1 + Cd1y
+            jj = Math.Acos((lxy * lxy + hjjl1 * hjjl1 - hjjl2 * hjjl2) / (2 * lxy * hjjl1)) * 180 / Math.PI
+            x = Math.Cos((DEG(jxy) - jj) * Math.PI / 180) * hjjl1 + Cd1x
+            y = Math.Sin((DEG(jxy) - jj) * Math.PI / 180) * hjjl1 + Cd1y
             x = Int((x + 0.0005) * 1000) / 1000
             y = Int((y + 0.0005) * 1000) / 1000
         End If

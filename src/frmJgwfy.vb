@@ -4,17 +4,16 @@ Public Class frmJgwfy
     End Sub
 
     Private Sub butJfyCalc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butJfyCalc.Click
-        Dim zby As Double
         Dim xq, yq, xh, yh As Double
-        Dim sQ, sH, sL, sR As String
+        Dim sZq, sYq, sZh, sYh As String
         Dim lc, jj, kq, kh, zz, zy As Double
         Dim ff, d1, mdQ As Double
         Dim JD, JL As Double
         Dim i As Integer
-        sQ = ""
-        sH = ""
-        sL = ""
-        sR = ""
+        sZq = ""
+        sYq = ""
+        sZh = ""
+        sYh = ""
         ' Each field is checked in turn and the first bad one stops the calculation, so no partial
         ' result is shown.
         If txtJfyLc.Text.Trim = "" Then
@@ -100,7 +99,6 @@ Public Class frmJgwfy
         pdqx(mdQ, 0, 0) '根据桩号判断线路，得到曲线上的坐标x,y和切线方位角n
         xq = x
         yq = y
-        zby = n '保存切线方位角
         ' Typed coordinates win only when both fields are filled; otherwise the selected list
         ' entry is used, or 0, 0 when nothing is chosen.
         If frmMain.txtCzX.Text.Trim <> "" And frmMain.txtCzY.Text.Trim <> "" Then
@@ -142,7 +140,7 @@ Public Class frmJgwfy
             cy = yh - yi
             JD = clacJD(cx, cy)
             JL = clacJL(cx, cy)
-            sQ = "左前点  方位角：" & chinaDMS(JD) & "  距离：" & intXS(JL) & "  X坐标：" & intXS(xh) & "  Y坐标：" & intXS(yh)
+            sZq = "左前点  方位角：" & chinaDMS(JD) & "  距离：" & intXS(JL) & "  X坐标：" & intXS(xh) & "  Y坐标：" & intXS(yh)
             If jj > 0 Then
                 ' The right corner lies at n + DEG(jj), e.g. n + 90 when DEG(jj) = 90.
                 xh = Math.Cos((n + DEG(jj)) * Math.PI / 180) * zy + d1
@@ -155,7 +153,7 @@ Public Class frmJgwfy
             cy = yh - yi
             JD = clacJD(cx, cy)
             JL = clacJL(cx, cy)
-            sH = "右前点  方位角：" & chinaDMS(JD) & "  距离：" & intXS(JL) & "  X坐标：" & intXS(xh) & "  Y坐标：" & intXS(yh)
+            sYq = "右前点  方位角：" & chinaDMS(JD) & "  距离：" & intXS(JL) & "  X坐标：" & intXS(xh) & "  Y坐标：" & intXS(yh)
 
             ' The back face uses 180 + n, the reverse of the tangent, with kh in place of kq.
             d1 = Math.Cos((180 + n) * Math.PI / 180) * (kh / Math.Cos((90 - DEG(jj)) * Math.PI / 180)) + x
@@ -171,7 +169,7 @@ Public Class frmJgwfy
             cy = yh - yi
             JD = clacJD(cx, cy)
             JL = clacJL(cx, cy)
-            sL = "左后点  方位角：" & chinaDMS(JD) & "  距离：" & intXS(JL) & "  X坐标：" & intXS(xh) & "  Y坐标：" & intXS(yh)
+            sZh = "左后点  方位角：" & chinaDMS(JD) & "  距离：" & intXS(JL) & "  X坐标：" & intXS(xh) & "  Y坐标：" & intXS(yh)
             If jj > 0 Then
                 xh = Math.Cos((n + DEG(jj)) * Math.PI / 180) * zy + d1
                 yh = Math.Sin((n + DEG(jj)) * Math.PI / 180) * zy + ff
@@ -183,7 +181,7 @@ Public Class frmJgwfy
             cy = yh - yi
             JD = clacJD(cx, cy)
             JL = clacJL(cx, cy)
-            sR = "右后点  方位角：" & chinaDMS(JD) & "  距离：" & intXS(JL) & "  X坐标：" & intXS(xh) & "  Y坐标：" & intXS(yh)
+            sYh = "右后点  方位角：" & chinaDMS(JD) & "  距离：" & intXS(JL) & "  X坐标：" & intXS(xh) & "  Y坐标：" & intXS(yh)
         Else
             ' Square layout: the offset kq runs at n - (90 - DEG(jj)) rather than along the
             ' tangent, so it is not scaled; x and y are added per corner below instead of into d1,
@@ -201,7 +199,7 @@ Public Class frmJgwfy
             cy = yh - yi
             JD = clacJD(cx, cy)
             JL = clacJL(cx, cy)
-            sQ = "左前点  方位角：" & chinaDMS(JD) & "  距离：" & intXS(JL) & "  X坐标：" & intXS(xh) & "  Y坐标：" & intXS(yh)
+            sZq = "左前点  方位角：" & chinaDMS(JD) & "  距离：" & intXS(JL) & "  X坐标：" & intXS(xh) & "  Y坐标：" & intXS(yh)
             If jj > 0 Then
                 xh = Math.Cos((n + DEG(jj)) * Math.PI / 180) * zy + d1 + x
                 yh = Math.Sin((n + DEG(jj)) * Math.PI / 180) * zy + ff + y
@@ -213,7 +211,7 @@ Public Class frmJgwfy
             cy = yh - yi
             JD = clacJD(cx, cy)
             JL = clacJL(cx, cy)
-            sH = "右前点  方位角：" & chinaDMS(JD) & "  距离：" & intXS(JL) & "  X坐标：" & intXS(xh) & "  Y坐标：" & intXS(yh)
+            sYq = "右前点  方位角：" & chinaDMS(JD) & "  距离：" & intXS(JL) & "  X坐标：" & intXS(xh) & "  Y坐标：" & intXS(yh)
 
             ' With DEG(jj) = 90 this direction is n + 180, straight back along the tangent.
             d1 = Math.Cos((n + 180 - (90 - DEG(jj))) * Math.PI / 180) * kh
@@ -229,7 +227,7 @@ Public Class frmJgwfy
             cy = yh - yi
             JD = clacJD(cx, cy)
             JL = clacJL(cx, cy)
-            sL = "左后点  方位角：" & chinaDMS(JD) & "  距离：" & intXS(JL) & "  X坐标：" & intXS(xh) & "  Y坐标：" & intXS(yh)
+            sZh = "左后点  方位角：" & chinaDMS(JD) & "  距离：" & intXS(JL) & "  X坐标：" & intXS(xh) & "  Y坐标：" & intXS(yh)
             If jj > 0 Then
                 xh = Math.Cos((n + DEG(jj)) * Math.PI / 180) * zy + d1 + x
                 yh = Math.Sin((n + DEG(jj)) * Math.PI / 180) * zy + ff + y
@@ -241,11 +239,9 @@ Public Class frmJgwfy
             cy = yh - yi
             JD = clacJD(cx, cy)
             JL = clacJL(cx, cy)
-            sR = "右后点  方位角：" & chinaDMS(JD) & "  距离：" & intXS(JL) & "  X坐标：" & intXS(xh) & "  Y坐标：" & intXS(yh)
+            sYh = "右后点  方位角：" & chinaDMS(JD) & "  距离：" & intXS(JL) & "  X坐标：" & intXS(xh) & "  Y坐标：" & intXS(yh)
         End If
-        ' sH holds the right-front point and sL the left-back point, so the output order is
-        ' left-front, right-front, left-back, right-back.
-        txtJfyJg.Text = sQ & vbNewLine & sH & vbNewLine & sL & vbNewLine & sR & vbNewLine & " 切线方位角：" & chinaDMS(DMS(n))
+        txtJfyJg.Text = sZq & vbNewLine & sYq & vbNewLine & sZh & vbNewLine & sYh & vbNewLine & " 切线方位角：" & chinaDMS(DMS(n))
 
     End Sub
 
