@@ -46,7 +46,7 @@ Partial Module Calc
             bgl = ad
         End If
         Dim pfj As Double = 0, plj As Double = 0
-        Dim sQx_lu As Double = 0, iCalc As Double = 0
+        Dim hp As Double = 0, lmgc As Double = 0
         Dim za1, za2, zaa As Double
         ' za1 and za2 are the grades either side of vertex m, and zaa is the tangent length
         ' |g2-g1|·R/2. Example: grades 0.02 and -0.01 with R = 10000 give zaa = 150.
@@ -55,12 +55,12 @@ Partial Module Calc
             za2 = (bg(m + 1) - bg(m)) / (glc(m + 1) - glc(m))
             zaa = Abs((za2 - za1) * rg(m) / 2)
             If k <= glc(m) - zaa Then
-                iCalc = (k - glc(m - 1)) * za1 + bg(m - 1)
+                lmgc = (k - glc(m - 1)) * za1 + bg(m - 1)
                 Exit For
             ElseIf k <= glc(m) + zaa Then
                 ' Parabola over the curve of length 2·zaa, starting at glc(m)-zaa: y = start +
                 ' g1·s + (g2-g1)·s²/(4·zaa).
-                iCalc = bg(m) - za1 * zaa + za1 * (k - (glc(m) - zaa)) + (za2 - za1) * (k - (glc(m) - zaa)) * (k - (glc(m) - zaa)) / (2 * zaa) / 2
+                lmgc = bg(m) - za1 * zaa + za1 * (k - (glc(m) - zaa)) + (za2 - za1) * (k - (glc(m) - zaa)) * (k - (glc(m) - zaa)) / (2 * zaa) / 2
                 Exit For
             End If
         Next
@@ -70,50 +70,48 @@ Partial Module Calc
         za1 = (bg(sss - 1) - bg(sss - 2)) / (glc(sss - 1) - glc(sss - 2))
         za2 = (bg(sss) - bg(sss - 1)) / (glc(sss) - glc(sss - 1))
         zaa = Abs((za2 - za1) * rg(m) / 2)
-        If k >= glc(sss - 1) + zaa Then iCalc = (k - glc(sss - 1)) * za2 + bg(sss - 1)
+        If k >= glc(sss - 1) + zaa Then lmgc = (k - glc(sss - 1)) * za2 + bg(sss - 1)
 
         ' Offsets within half of czk take the profile elevation unchanged, with no crossfall
         ' added.
         If Abs(d) <= ska Then
-            jsgc = iCalc
+            jsgc = lmgc
         ElseIf cglxCalc = 0 Then
             ' Linear interpolation of crossfall between ck stations. The interval is half-open, so
             ' a shared station belongs to the later interval; the last interval also takes ck(ccc).
             For m = 1 To ccc  '直线超高
                 If k >= ck(m - 1) And (k < ck(m) Or (m = ccc And k = ck(m))) Then
                     If d < 0 Then
-                        sQx_lu = (cf(m) - cf(m - 1)) / (ck(m) - ck(m - 1)) * (k - ck(m - 1)) + cf(m - 1)
+                        hp = (cf(m) - cf(m - 1)) / (ck(m) - ck(m - 1)) * (k - ck(m - 1)) + cf(m - 1)
                         If cz(m - 1) > -1 Then
                             ' The outer slope pfj is btpg unless cz(m-1) is -1 or less. In that
                             ' case it is the smaller of the current crossfall and btpg.
                             pfj = btpg
-                        ElseIf sQx_lu < btpg Then
-                            pfj = sQx_lu
+                        ElseIf hp < btpg Then
+                            pfj = hp
                         Else
                             pfj = btpg
                         End If
-                        Dim a5 As Double = btzyp - btrzyp
-                        If bgp > a5 Then
-                            ' The width up to btzyp-btrzyp is sloped at sQx_lu from ska outward.
+                        If bgp > btzyp - btrzyp Then
+                            ' The width up to btzyp-btrzyp is sloped at hp from ska outward.
                             ' The rest out to bgp is sloped at pfj.
-                            iCalc = iCalc + sQx_lu * (btzyp - ska - btrzyp) + (bgp - (btzyp - btrzyp)) * pfj
+                            lmgc = lmgc + hp * (btzyp - ska - btrzyp) + (bgp - (btzyp - btrzyp)) * pfj
                         Else
-                            iCalc = iCalc + sQx_lu * (bgp - ska)
+                            lmgc = lmgc + hp * (bgp - ska)
                         End If
                     Else
-                        sQx_lu = (cu(m) - cu(m - 1)) / (ck(m) - ck(m - 1)) * (k - ck(m - 1)) + cu(m - 1)
+                        hp = (cu(m) - cu(m - 1)) / (ck(m) - ck(m - 1)) * (k - ck(m - 1)) + cu(m - 1)
                         If cz(m - 1) < 1 Then
                             plj = btpg
-                        ElseIf sQx_lu < btpg Then
-                            plj = sQx_lu
+                        ElseIf hp < btpg Then
+                            plj = hp
                         Else
                             plj = btpg
                         End If
-                        Dim a6 As Double = btzyl - btrzyl
-                        If bgl > a6 Then
-                            iCalc = iCalc + sQx_lu * (btzyl - ska - btrzyl) + (bgl - (btzyl - btrzyl)) * plj
+                        If bgl > btzyl - btrzyl Then
+                            lmgc = lmgc + hp * (btzyl - ska - btrzyl) + (bgl - (btzyl - btrzyl)) * plj
                         Else
-                            iCalc = iCalc + sQx_lu * (bgl - ska)
+                            lmgc = lmgc + hp * (bgl - ska)
                         End If
                     End If
                 End If
@@ -124,42 +122,40 @@ Partial Module Calc
             For m = 1 To ccc
                 If k >= ck(m - 1) And (k < ck(m) Or (m = ccc And k = ck(m))) Then
                     If d < 0 Then
-                        sQx_lu = (cf(m) - cf(m - 1)) * ((k - ck(m - 1)) ^ 2) / ((ck(m) - ck(m - 1)) ^ 3) * _
+                        hp = (cf(m) - cf(m - 1)) * ((k - ck(m - 1)) ^ 2) / ((ck(m) - ck(m - 1)) ^ 3) * _
                                  (3 * (ck(m) - ck(m - 1)) - 2 * (k - ck(m - 1))) + cf(m - 1)
                         If cz(m - 1) > -1 Then
                             pfj = btpg
-                        ElseIf sQx_lu < btpg Then
-                            pfj = sQx_lu
+                        ElseIf hp < btpg Then
+                            pfj = hp
                         Else
                             pfj = btpg
                         End If
-                        Dim a5 As Double = btzyp - btrzyp
-                        If bgp > a5 Then
-                            iCalc = iCalc + sQx_lu * (btzyp - ska - btrzyp) + (bgp - (btzyp - btrzyp)) * pfj
+                        If bgp > btzyp - btrzyp Then
+                            lmgc = lmgc + hp * (btzyp - ska - btrzyp) + (bgp - (btzyp - btrzyp)) * pfj
                         Else
-                            iCalc = iCalc + sQx_lu * (bgp - ska)
+                            lmgc = lmgc + hp * (bgp - ska)
                         End If
                     Else
-                        sQx_lu = (cu(m) - cu(m - 1)) * ((k - ck(m - 1)) ^ 2) / ((ck(m) - ck(m - 1)) ^ 3) * _
+                        hp = (cu(m) - cu(m - 1)) * ((k - ck(m - 1)) ^ 2) / ((ck(m) - ck(m - 1)) ^ 3) * _
                                             (3 * (ck(m) - ck(m - 1)) - 2 * (k - ck(m - 1))) + cu(m - 1)
                         If cz(m - 1) < 1 Then
                             plj = btpg
-                        ElseIf sQx_lu < btpg Then
-                            plj = sQx_lu
+                        ElseIf hp < btpg Then
+                            plj = hp
                         Else
                             plj = btpg
                         End If
-                        Dim a6 As Double = btzyl - btrzyl
-                        If bgl > a6 Then
-                            iCalc = iCalc + sQx_lu * (btzyl - ska - btrzyl) + (bgl - (btzyl - btrzyl)) * plj
+                        If bgl > btzyl - btrzyl Then
+                            lmgc = lmgc + hp * (btzyl - ska - btrzyl) + (bgl - (btzyl - btrzyl)) * plj
                         Else
-                            iCalc = iCalc + sQx_lu * (bgl - ska)
+                            lmgc = lmgc + hp * (bgl - ska)
                         End If
                     End If
                 End If
             Next
         End If
-        jsgc = iCalc
+        jsgc = lmgc
     End Function
 
     ''' <summary>
@@ -217,39 +213,39 @@ Partial Module Calc
     Public Sub pdqx(ByVal lc As Double, ByVal jd As Double, ByVal jl As Double)
         Dim dx As Double
         Try
-            Dim i_k As Integer
-            For i_k = 1 To zbiii
-                If lc >= slc(i_k - 1) And lc <= slc(i_k) Then
+            Dim i As Integer
+            For i = 1 To zbiii
+                If lc >= slc(i - 1) And lc <= slc(i) Then
                     Dim hx, hy As Double
                     ' Radii are stored in sr and sh. A stored 0 means curvature 0, which is a
                     ' straight line.
-                    If sr(i_k - 1) <> 0 Then hy = 1 / sr(i_k - 1) Else hy = sr(i_k - 1)
-                    If sh(i_k - 1) <> 0 Then hx = 1 / sh(i_k - 1) Else hx = sh(i_k - 1)
-                    Dim q1yn, i_minus, i_f As Double
-                    q1yn = 48
-                    i_minus = lc - slc(i_k - 1)    '实际里程减去上桩号
-                    ' i_f is the curvature increase across i_minus. It plays the role of c in
-                    ' jszb, with the same Simpson integration below.
-                    i_f = (hx - hy) / (slc(i_k) - slc(i_k - 1)) * i_minus
-                    n = deg(sn(i_k - 1)) + (i_f + 2 * hy) * i_minus * 90 / PI
+                    If sr(i - 1) <> 0 Then hy = 1 / sr(i - 1) Else hy = sr(i - 1)
+                    If sh(i - 1) <> 0 Then hx = 1 / sh(i - 1) Else hx = sh(i - 1)
+                    Dim z1, lcc, c As Double
+                    z1 = 48
+                    lcc = lc - slc(i - 1)    '实际里程减去上桩号
+                    ' c is the curvature increase across lcc, as in jszb, with the same
+                    ' Simpson integration below.
+                    c = (hx - hy) / (slc(i) - slc(i - 1)) * lcc
+                    n = deg(sn(i - 1)) + (c + 2 * hy) * lcc * 90 / PI
                     x = 0
                     y = 0
-                    Dim i_jdx, i_jdy As Double
-                    i_jdx = 0
-                    i_jdy = 0
-                    While q1yn > 0
-                        x = x + Cos((deg(sn(i_k - 1)) + (i_f * (2 * q1yn - 1) / 96 + 2 * hy) * (i_minus / 2) * (2 * q1yn - 1) / 96 * 180 / PI) * PI / 180)
-                        y = y + Sin((deg(sn(i_k - 1)) + (i_f * (2 * q1yn - 1) / 96 + 2 * hy) * (i_minus / 2) * (2 * q1yn - 1) / 96 * 180 / PI) * PI / 180)
-                        q1yn = q1yn - 1
+                    Dim ic2, ic3 As Double
+                    ic2 = 0
+                    ic3 = 0
+                    While z1 > 0
+                        x = x + Cos((deg(sn(i - 1)) + (c * (2 * z1 - 1) / 96 + 2 * hy) * (lcc / 2) * (2 * z1 - 1) / 96 * 180 / PI) * PI / 180)
+                        y = y + Sin((deg(sn(i - 1)) + (c * (2 * z1 - 1) / 96 + 2 * hy) * (lcc / 2) * (2 * z1 - 1) / 96 * 180 / PI) * PI / 180)
+                        z1 = z1 - 1
                     End While
-                    q1yn = 47
-                    While q1yn > 0
-                        i_jdx = i_jdx + Cos((deg(sn(i_k - 1)) + (i_f * q1yn / 48 + 2 * hy) * (i_minus / 2) * (q1yn / 48) * 180 / PI) * PI / 180)
-                        i_jdy = i_jdy + Sin((deg(sn(i_k - 1)) + (i_f * q1yn / 48 + 2 * hy) * (i_minus / 2) * (q1yn / 48) * 180 / PI) * PI / 180)
-                        q1yn = q1yn - 1
+                    z1 = 47
+                    While z1 > 0
+                        ic2 = ic2 + Cos((deg(sn(i - 1)) + (c * z1 / 48 + 2 * hy) * (lcc / 2) * (z1 / 48) * 180 / PI) * PI / 180)
+                        ic3 = ic3 + Sin((deg(sn(i - 1)) + (c * z1 / 48 + 2 * hy) * (lcc / 2) * (z1 / 48) * 180 / PI) * PI / 180)
+                        z1 = z1 - 1
                     End While
-                    x = sx(i_k - 1) + i_minus / 288 * (Cos(deg(sn(i_k - 1)) * PI / 180) + 4 * x + 2 * i_jdx + Cos(n * PI / 180))    '计算终点的X坐标
-                    y = sy(i_k - 1) + i_minus / 288 * (Sin(deg(sn(i_k - 1)) * PI / 180) + 4 * y + 2 * i_jdy + Sin(n * PI / 180))    '计算终点的Y坐标
+                    x = sx(i - 1) + lcc / 288 * (Cos(deg(sn(i - 1)) * PI / 180) + 4 * x + 2 * ic2 + Cos(n * PI / 180))    '计算终点的X坐标
+                    y = sy(i - 1) + lcc / 288 * (Sin(deg(sn(i - 1)) * PI / 180) + 4 * y + 2 * ic3 + Sin(n * PI / 180))    '计算终点的Y坐标
                     ' The stake point lies jl from the centreline point along the heading n + jd.
                     x = x + Cos((jd + n) * PI / 180) * jl     '给定距离和方位角计算测点坐标
                     y = y + Sin((jd + n) * PI / 180) * jl     '给定距离和方位角计算测点坐标
@@ -267,17 +263,17 @@ Partial Module Calc
                     frmMain.txtFyjl.Text = intXS(C2)
                     frmMain.txtFyX.Text = intXS(x)
                     frmMain.txtFyY.Text = intXS(y)
-                    Dim bbb As Double
-                    If n < 0 Then bbb = n + 360 Else bbb = n
-                    frmMain.txtFyQxfwj.Text = chinaDMS(DMS(bbb))
+                    Dim qxfwj As Double
+                    If n < 0 Then qxfwj = n + 360 Else qxfwj = n
+                    frmMain.txtFyQxfwj.Text = chinaDMS(DMS(qxfwj))
                     ' jd = 270 marks the side that jsgc treats as negative offset, so the sign of
                     ' jl is flipped to match.
                     If jd = 270 Then jl = -jl
                     ' When the first two profile chainages coincide, jsgc would divide by a
                     ' zero-length grade, so the elevation is not computed.
                     If glc(0) <> glc(1) Then
-                        Dim innnn As Double
-                        innnn = Int((jsgc(lc, jl) + 0.0005) * 1000) / 1000
+                        Dim sjgc As Double
+                        sjgc = Int((jsgc(lc, jl) + 0.0005) * 1000) / 1000
                         If frmMain.txtFyhd.Text.Trim <> "" Then
                             If IsNumeric(frmMain.txtFyhd.Text.Trim) = False Then
                                 MsgBox("路面厚度必须为数字！", 0, "提示")
@@ -290,7 +286,7 @@ Partial Module Calc
                         End If
                         ' intXS returns text, which is converted to a number for the subtraction.
                         ' The display can lose trailing zeros, for example 12.300 shows as 12.3.
-                        frmMain.txtFygc.Text = intXS(innnn) - dx
+                        frmMain.txtFygc.Text = intXS(sjgc) - dx
                     End If
                 End If
             Next

@@ -34,7 +34,7 @@ Public Class frmPlfy
     End Sub
 
     Private Sub butFyNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butFyNext.Click
-        Dim a As Double
+        Dim jsqdlc As Double
         '计算起点里程
         If txtPlqd.Text.Trim = "" Then
             MsgBox("计算起点里程不能为空！", , "注意")
@@ -45,31 +45,31 @@ Public Class frmPlfy
             Exit Sub
         End If
         qdlc = txtPlqd.Text.Trim
-        a = qdlc
+        jsqdlc = qdlc
         If bDl Then
             For i = 0 To ddd
                 ' A chainage inside a break's gap between dlq(i) and dlz(i) is rejected before any
                 ' conversion.
-                If (a > dlq(i) And qdlc < dlz(i)) Then
+                If (jsqdlc > dlq(i) And qdlc < dlz(i)) Then
                     MsgBox("桩号不存在，请检查断链数据！", , "注意")
                     Exit Sub
                 End If
                 ' Once past a break, its dlc value is subtracted so the range test uses continuous
                 ' chainage. For example, with dlz = 500 and dlc = 20, an entry of 600 becomes 580.
-                If (a >= dlz(i) And dlc(i) > 0 Or a > dlq(i) And dlc(i) < 0) Then a = a - dlc(i)
+                If (jsqdlc >= dlz(i) And dlc(i) > 0 Or jsqdlc > dlq(i) And dlc(i) < 0) Then jsqdlc = jsqdlc - dlc(i)
             Next
             '加计算起点允许为负
             If qdlc < 0 Then
                 For i = 0 To ddd
                     If Math.Abs(qdlc) >= dlz(i) Then
-                        a = a - dlc(i)
+                        jsqdlc = jsqdlc - dlc(i)
                     End If
                 Next
             End If
         End If
         ' The range test uses the magnitude, so negative chainages must also lie between slc(0)
         ' and slc(zbiii).
-        If (Math.Abs(a) < slc(0) Or Math.Abs(a) > slc(zbiii)) Then
+        If (Math.Abs(jsqdlc) < slc(0) Or Math.Abs(jsqdlc) > slc(zbiii)) Then
             MsgBox("计算起点里程超出计算范围！", , "注意")
             Exit Sub
         End If
@@ -89,26 +89,26 @@ Public Class frmPlfy
             Exit Sub
         End If
         zdlc = txtPlzd.Text.Trim
-        Dim b As Double
-        b = zdlc
+        Dim jszdlc As Double
+        jszdlc = zdlc
         If bDl Then
             For i = 0 To ddd
-                If (b > dlq(i) And zdlc < dlz(i)) Then
+                If (jszdlc > dlq(i) And zdlc < dlz(i)) Then
                     MsgBox("桩号不存在，请检查断链数据！", , "注意")
                     Exit Sub
                 End If
-                If (b >= dlz(i) And dlc(i) > 0 Or b > dlq(i) And dlc(i) < 0) Then b = b - dlc(i)
+                If (jszdlc >= dlz(i) And dlc(i) > 0 Or jszdlc > dlq(i) And dlc(i) < 0) Then jszdlc = jszdlc - dlc(i)
             Next
             '加终点桩号为负
             If zdlc < 0 Then
                 For i = 0 To ddd
                     If Math.Abs(zdlc) >= dlz(i) Then
-                        b = b - dlc(i)
+                        jszdlc = jszdlc - dlc(i)
                     End If
                 Next
             End If
         End If
-        If (Math.Abs(b) < slc(0) Or Math.Abs(b) > slc(zbiii)) Then
+        If (Math.Abs(jszdlc) < slc(0) Or Math.Abs(jszdlc) > slc(zbiii)) Then
             MsgBox("计算终点里程超出计算范围！", , "注意")
             Exit Sub
         End If
