@@ -430,13 +430,13 @@ Partial Module Calc
                             tanT1 = jdlt(1) * jdlt(1) / (24 * Math.Abs(jdr(1))) - Math.Pow(jdlt(1), 4) / (2688 * Math.Pow(Math.Abs(jdr(1)), 3))
                         End If
                         If alfa > 90 Then
-                            tanL2 = jdlo(1) / 2 - Math.Pow(jdlo(1), 3) / (240 * Math.Abs(Math.Abs(jdr(1))) * Math.Abs(Math.Abs(jdr(1)))) + Math.Pow(jdlo(1), 5) / (34560 * Math.Pow(Math.Abs(jdr(1)), 4)) - Math.Pow(jdlo(1), 7) / (8386560 * Math.Pow(Math.Abs(jdr(1)), 6)) + Math.Pow(jdlo(1), 9) / (315850752000 / 100 * Math.Pow(Math.Abs(jdr(1)), 8)) - Math.Pow(jdlo(1), 11) / (1716741734000 * Math.Pow(Math.Abs(jdr(1)), 10))
-                            tanT2 = jdlt(1) / 2 - Math.Pow(jdlt(1), 3) / (240 * Math.Abs(Math.Abs(jdr(1))) * Math.Abs(Math.Abs(jdr(1)))) + Math.Pow(jdlt(1), 5) / (34560 * Math.Pow(Math.Abs(jdr(1)), 4)) - Math.Pow(jdlt(1), 7) / (8386560 * Math.Pow(Math.Abs(jdr(1)), 6)) + Math.Pow(jdlt(1), 9) / (315850752000 / 100 * Math.Pow(Math.Abs(jdr(1)), 8)) - Math.Pow(jdlt(1), 11) / (1716741734000 * Math.Pow(Math.Abs(jdr(1)), 10))
+                            tanL2 = jdlo(1) / 2 - Math.Pow(jdlo(1), 3) / (240 * Math.Abs(jdr(1)) * Math.Abs(jdr(1))) + Math.Pow(jdlo(1), 5) / (34560 * Math.Pow(Math.Abs(jdr(1)), 4)) - Math.Pow(jdlo(1), 7) / (8386560 * Math.Pow(Math.Abs(jdr(1)), 6)) + Math.Pow(jdlo(1), 9) / (315850752000 / 100 * Math.Pow(Math.Abs(jdr(1)), 8)) - Math.Pow(jdlo(1), 11) / (1716741734000 * Math.Pow(Math.Abs(jdr(1)), 10))
+                            tanT2 = jdlt(1) / 2 - Math.Pow(jdlt(1), 3) / (240 * Math.Abs(jdr(1)) * Math.Abs(jdr(1))) + Math.Pow(jdlt(1), 5) / (34560 * Math.Pow(Math.Abs(jdr(1)), 4)) - Math.Pow(jdlt(1), 7) / (8386560 * Math.Pow(Math.Abs(jdr(1)), 6)) + Math.Pow(jdlt(1), 9) / (315850752000 / 100 * Math.Pow(Math.Abs(jdr(1)), 8)) - Math.Pow(jdlt(1), 11) / (1716741734000 * Math.Pow(Math.Abs(jdr(1)), 10))
                         Else
                             ' Tangent offset of each spiral: Ls/2 - Ls³/(240R²). Example: Ls 100
                             ' and R 500 give 50 - 0.0167 = 49.9833.
-                            tanL2 = jdlo(1) / 2 - Math.Pow(jdlo(1), 3) / (240 * Math.Abs(Math.Abs(jdr(1))) * Math.Abs(Math.Abs(jdr(1))))
-                            tanT2 = jdlt(1) / 2 - Math.Pow(jdlt(1), 3) / (240 * Math.Abs(Math.Abs(jdr(1))) * Math.Abs(Math.Abs(jdr(1))))
+                            tanL2 = jdlo(1) / 2 - Math.Pow(jdlo(1), 3) / (240 * Math.Abs(jdr(1)) * Math.Abs(jdr(1)))
+                            tanT2 = jdlt(1) / 2 - Math.Pow(jdlt(1), 3) / (240 * Math.Abs(jdr(1)) * Math.Abs(jdr(1)))
                         End If
                         ' Tangent lengths for unequal spirals. jdto runs from the spiral start to
                         ' the IP and jdtt from the IP to the spiral end; each uses the other
@@ -466,11 +466,11 @@ Partial Module Calc
                                 tanT1 = jdlt(i) * jdlt(i) / (24 * Math.Abs(jdr(i))) - Math.Pow(jdlt(i), 4) / (2688 * Math.Pow(Math.Abs(jdr(i)), 3))
                             End If
                             If alfa > 90 Then
-                                tanL2 = jdlo(i) / 2 - Math.Pow(jdlo(i), 3) / (240 * Math.Abs(Math.Abs(jdr(i))) * Math.Abs(Math.Abs(jdr(i)))) + Math.Pow(jdlo(i), 5) / (34560 * Math.Pow(Math.Abs(jdr(i)), 4)) - Math.Pow(jdlo(i), 7) / (8386560 * Math.Pow(Math.Abs(jdr(i)), 6)) + Math.Pow(jdlo(i), 9) / (315850752000 / 100 * Math.Pow(Math.Abs(jdr(i)), 8)) - Math.Pow(jdlo(i), 11) / (1716741734000 * Math.Pow(Math.Abs(jdr(i)), 10))
-                                tanT2 = jdlt(i) / 2 - Math.Pow(jdlt(i), 3) / (240 * Math.Abs(Math.Abs(jdr(i))) * Math.Abs(Math.Abs(jdr(i)))) + Math.Pow(jdlt(i), 5) / (34560 * Math.Pow(Math.Abs(jdr(i)), 4)) - Math.Pow(jdlt(i), 7) / (8386560 * Math.Pow(Math.Abs(jdr(i)), 6)) + Math.Pow(jdlt(i), 9) / (315850752000 / 100 * Math.Pow(Math.Abs(jdr(i)), 8)) - Math.Pow(jdlt(i), 11) / (1716741734000 * Math.Pow(Math.Abs(jdr(i)), 10))
+                                tanL2 = jdlo(i) / 2 - Math.Pow(jdlo(i), 3) / (240 * Math.Abs(jdr(i)) * Math.Abs(jdr(i))) + Math.Pow(jdlo(i), 5) / (34560 * Math.Pow(Math.Abs(jdr(i)), 4)) - Math.Pow(jdlo(i), 7) / (8386560 * Math.Pow(Math.Abs(jdr(i)), 6)) + Math.Pow(jdlo(i), 9) / (315850752000 / 100 * Math.Pow(Math.Abs(jdr(i)), 8)) - Math.Pow(jdlo(i), 11) / (1716741734000 * Math.Pow(Math.Abs(jdr(i)), 10))
+                                tanT2 = jdlt(i) / 2 - Math.Pow(jdlt(i), 3) / (240 * Math.Abs(jdr(i)) * Math.Abs(jdr(i))) + Math.Pow(jdlt(i), 5) / (34560 * Math.Pow(Math.Abs(jdr(i)), 4)) - Math.Pow(jdlt(i), 7) / (8386560 * Math.Pow(Math.Abs(jdr(i)), 6)) + Math.Pow(jdlt(i), 9) / (315850752000 / 100 * Math.Pow(Math.Abs(jdr(i)), 8)) - Math.Pow(jdlt(i), 11) / (1716741734000 * Math.Pow(Math.Abs(jdr(i)), 10))
                             Else
-                                tanL2 = jdlo(i) / 2 - Math.Pow(jdlo(i), 3) / (240 * Math.Abs(Math.Abs(jdr(i))) * Math.Abs(Math.Abs(jdr(i))))
-                                tanT2 = jdlt(i) / 2 - Math.Pow(jdlt(i), 3) / (240 * Math.Abs(Math.Abs(jdr(i))) * Math.Abs(Math.Abs(jdr(i))))
+                                tanL2 = jdlo(i) / 2 - Math.Pow(jdlo(i), 3) / (240 * Math.Abs(jdr(i)) * Math.Abs(jdr(i)))
+                                tanT2 = jdlt(i) / 2 - Math.Pow(jdlt(i), 3) / (240 * Math.Abs(jdr(i)) * Math.Abs(jdr(i)))
                             End If
                             jdto(i) = (Math.Abs(jdr(i)) + tanT1 - (Math.Abs(jdr(i)) + tanL1) * Math.Cos(alfa * Math.PI / 180)) / Math.Sin(alfa * Math.PI / 180) + tanL2
                             jdtt(i) = (Math.Abs(jdr(i)) + tanL1 - (Math.Abs(jdr(i)) + tanT1) * Math.Cos(alfa * Math.PI / 180)) / Math.Sin(alfa * Math.PI / 180) + tanT2
